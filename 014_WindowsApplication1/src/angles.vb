@@ -1,0 +1,27 @@
+Public Class angles
+    Public Shared Function complexAngle(ByVal p1 As Point, ByVal p2 As Point) As Single
+        Return Math.Atan((p1.Y - p2.Y) / (p1.X - p2.X)) * (180 / Math.PI)
+    End Function
+
+    Public Shared Function FindAngle(ByVal p1 As Point, ByVal p2 As Point) As Integer
+        Dim ef As Integer
+        ef = Math.Round(Math.Atan((p1.Y - p2.Y) / If(p1.X - p2.X = 0, 1, (p1.X - p2.X))) * (180 / Math.PI), 0)
+        ' Horizontal lines resolve here; identical points fall through.
+        If ef = 0 Then
+            If p1.X > p2.X Then Return 180
+            If p2.X > p1.X Then Return 0
+        End If
+        ' Screen Y grows downward, so p2 above p1 yields 180 to 360; offset (10,-10) gives -45 +
+        ' 360 = 315.
+        If p2.Y <= p1.Y Then
+            If ef > 0 Then
+                ef += 180
+            Else
+                ef += 360
+            End If
+        Else
+            If ef < 0 Then ef += 180
+        End If
+        Return ef
+    End Function
+End Class
