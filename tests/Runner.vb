@@ -1,0 +1,114 @@
+Imports System.Reflection
+Imports System.Threading
+Imports Xunit.Runners
+
+''' <summary>
+''' The in-process test runner that every VB part's Tests.exe starts with. Start it as the revision
+''' menu started the parts: mono Tests.exe Maths Revision V1.0. It prints "N passed, N failed" and
+''' exits non-zero when a test fails or none ran.
+''' </summary>
+Module Runner
+
+    Function Main() As Integer
+        Dim passed, failed As Integer
+        Dim finished As New ManualResetEvent(False)
+        Using tests = AssemblyRunner.WithoutAppDomain(Assembly.GetExecutingAssembly().Location)
+            tests.OnTestPassed = Sub(info) Interlocked.Increment(passed)
+            tests.OnTestFailed = Sub(info)
+                                     Interlocked.Increment(failed)
+                                     Console.WriteLine("FAIL {0}: {1}{2}{3}", info.TestDisplayName, info.ExceptionMessage, Environment.NewLine, info.ExceptionStackTrace)
+                                 End Sub
+            tests.OnExecutionComplete = Sub(info) finished.Set()
+            tests.Start(parallel:=False)
+            finished.WaitOne()
+            While tests.Status <> AssemblyRunnerStatus.Idle
+                Thread.Sleep(50)
+            End While
+        End Using
+        Console.WriteLine("{0} passed, {1} failed", passed, failed)
+        Return If(failed = 0 AndAlso passed > 0, 0, 1)
+    End Function
+
+End Module
+
+''' <summary>
+''' What a pupil does to a window: show it, click, type, and answer the dialogs it opens.
+''' </summary>
+Module Pupil
+
+    ''' <summary>Shows the form as the menu-started program would and lets it settle.</summary>
+    Function Open(Of T As Form)(form As T) As T
+        form.Show()
+        Settle()
+        Return form
+    End Function
+
+    Sub Settle()
+        For i = 1 To 5
+            Application.DoEvents()
+        Next
+    End Sub
+
+    Sub Click(button As Button)
+        button.PerformClick()
+        Settle()
+    End Sub
+
+    ''' <summary>Raises a control's event through its protected On... method, as a key or the mouse would: Raise(box, "KeyDown", New KeyEventArgs(Keys.Enter)).</summary>
+    Sub Raise(control As Control, eventName As String, e As EventArgs)
+        control.GetType().GetMethod("On" & eventName, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(control, {e})
+        Settle()
+    End Sub
+
+    ''' <summary>A click at (x, y) on the control: mouse down, up, click.</summary>
+    Sub ClickAt(control As Control, x As Integer, y As Integer, Optional button As MouseButtons = MouseButtons.Left)
+        Dim e As New MouseEventArgs(button, 1, x, y, 0)
+        Raise(control, "MouseDown", e)
+        Raise(control, "MouseUp", e)
+        Raise(control, "Click", e)
+        Raise(control, "MouseClick", e)
+    End Sub
+
+    ''' <summary>Types each character: KeyPress, and the character goes into the box unless a handler stops it.</summary>
+    Sub Type(box As TextBoxBase, text As String)
+        For Each c In text
+            Dim e As New KeyPressEventArgs(c)
+            Raise(box, "KeyPress", e)
+            If Not e.Handled Then box.SelectedText = c
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Runs the action and returns the text of each message box it shows (closing them), typing
+    ''' reply into each input box it shows and pressing OK.
+    ''' </summary>
+    Function Dialogs(action As Action, Optional reply As String = "") As List(Of String)
+        Dim seen As New List(Of String)
+        Dim timer As New Windows.Forms.Timer With {.Interval = 50}
+        AddHandler timer.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                       If Not f.Modal Then Continue For
+                                       Dim text = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                                       If text IsNot Nothing Then
+                                           seen.Add(CStr(text.GetValue(f)))
+                                           f.DialogResult = DialogResult.OK
+                                       Else
+                                           Dim box = f.Controls.OfType(Of TextBox)().FirstOrDefault()
+                                           If box Is Nothing Then Continue For
+                                           box.Text = reply
+                                           seen.Add(reply)
+                                           f.DialogResult = DialogResult.OK
+                                       End If
+                                   Next
+                               End Sub
+        timer.Start()
+        Try
+            action()
+            Settle()
+        Finally
+            timer.Stop()
+        End Try
+        Return seen
+    End Function
+
+End Module
