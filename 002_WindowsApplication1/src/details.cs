@@ -7,6 +7,16 @@ namespace WindowsApplication1 {
     [global::Microsoft.VisualBasic.CompilerServices.DesignerGenerated()]
     public class details : UserControl {
         
+        [System.Diagnostics.DebuggerNonUserCode()]
+        public details() {
+            this.MouseDown += new MouseEventHandler(details_MouseDown);
+            this.Paint += new PaintEventHandler(details_Paint);
+            InitializeComponent();
+            // The circle around the glyph at (24, -2); Wingdings arrows for folded and unfolded.
+            btn = new Rectangle(24, 0, 14, 14);
+            btnText = new string[] { "\u00E2", "\u00E1" };
+        }
+        
         // UserControl overrides dispose to clean up the component list.
         [System.Diagnostics.DebuggerNonUserCode()]
         override protected void Dispose(bool disposing) {
