@@ -215,7 +215,7 @@ Public Class Enlargement
 
     Private Function ic2X(ByVal x As Integer) As Integer
         If (x + 8) < 0 Then
-            Return (x + 8) * 25
+            Return (x + 9) * 25
         Else
             Return colPoints(x + 8)
         End If
@@ -223,7 +223,7 @@ Public Class Enlargement
 
     Private Function ir2Y(ByVal y As Integer) As Integer
         If (y - 10) > 0 Then
-            Return (-(y - 10)) * 25
+            Return (-(y - 11)) * 25
         Else
             Return rowPoints(Math.Abs(y - 10))
         End If

@@ -290,19 +290,19 @@ Public Class Reflection
     End Function
 
     ''' <summary>
-    ''' Grid x to pixel, e.g. ic2X(-2) = colPoints(6) = 175. Below -8 it returns (x + 8) * 25, a
-    ''' negative pixel left of the control.
+    ''' Grid x to pixel, e.g. ic2X(-2) = colPoints(6) = 175. Below -8 it returns (x + 9) * 25, a
+    ''' pixel at or left of the control's edge.
     ''' </summary>
     Private Function ic2X(ByVal x As Integer) As Integer
-        If x + 8 < 0 Then Return (x + 8) * 25 Else Return colPoints(x + 8)
+        If x + 8 < 0 Then Return (x + 9) * 25 Else Return colPoints(x + 8)
     End Function
 
     ''' <summary>
-    ''' Grid y to pixel, e.g. ir2Y(3) = rowPoints(7) = 200. Above 10 it returns a negative pixel
-    ''' above the control.
+    ''' Grid y to pixel, e.g. ir2Y(3) = rowPoints(7) = 200. Above 10 it returns a pixel at or
+    ''' above the control's edge.
     ''' </summary>
     Private Function ir2Y(ByVal y As Integer) As Integer
-        If y - 10 > 0 Then Return (0 - (y - 10)) * 25 Else Return rowPoints(Math.Abs(y - 10))
+        If y - 10 > 0 Then Return (0 - (y - 11)) * 25 Else Return rowPoints(Math.Abs(y - 10))
     End Function
 
     Private Enum mirrorLine
@@ -335,6 +335,22 @@ Public Class Reflection
     Private Sub nudIntersection_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles nudIntersection.KeyPress
         ' Typed characters are swallowed, so the offset cannot be entered from the keyboard.
         e.Handled = True
+    End Sub
+
+    Private Sub cboLine_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        lineOfSymmetry = CType(cboLine.SelectedIndex, mirrorLine)
+        nudIntersection_ValueChanged(sender, e)
+    End Sub
+
+    Private Sub nudIntersection_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' The diagonals run across the grid from x = -8 to x = 8. Ends past the grid are covered by
+        ' the margins OnPaint fills last.
+        Dim m As Integer = Convert.ToInt32(nudIntersection.Value)
+        dStartPointSWtoNE = New Point(ic2X(-8), ir2Y(-8 + m))         'y = x + m
+        dEndPointSWtoNE = New Point(ic2X(8), ir2Y(8 + m))
+        dStartPointNWtoSE = New Point(ic2X(-8), ir2Y(8 + m))          'y = -x + m
+        dEndPointNWtoSE = New Point(ic2X(8), ir2Y(-8 + m))
+        Invalidate()
     End Sub
 #End Region
 

@@ -230,12 +230,12 @@ Public Class Rotation
 	End Function
 
 	Private Function ic2X(x As Integer) As Integer
-		Return If(x + 8 < 0, (x + 8) * 25, colPoints(x + 8))
+		Return If(x + 8 < 0, (x + 9) * 25, colPoints(x + 8))
 	End Function
 
 	Private Function ir2Y(y As Integer) As Integer
 		' For y up to 10 the row index is 10 - y, so y = 0 gives rowPoints(10) = 275.
-		Return If(y - 10 > 0, (0 - (y - 10)) * 25, rowPoints(Math.Abs(y - 10)))
+		Return If(y - 10 > 0, (0 - (y - 11)) * 25, rowPoints(Math.Abs(y - 10)))
 	End Function
 
 

@@ -155,14 +155,14 @@ Public Class Translation
         ' An index below 0 would fall outside colPoints, so the pixel is computed directly. It
         ' lands left of the plot.
         If x + 8 < 0 Then
-            Return (x + 8) * 25
+            Return (x + 9) * 25
         Else
             Return colPoints(x + 8)
         End If
     End Function
     Private Function ir2Y(y As Integer) As Integer
         If y - 10 > 0 Then
-            Return ((0 - (y - 10)) * 25)
+            Return ((0 - (y - 11)) * 25)
         Else
             Return rowPoints(Math.Abs(y - 10))
         End If
