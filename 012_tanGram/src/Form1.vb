@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Public Class Form1
     Public ptA, ptB, ptC, ptD, ptE, ptF, ptG, ptH, ptI, ptJ As Point
 
-    Private dt As DataTable
+    Private dt As New DataTable
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim commandLineArgs As String() = System.Environment.GetCommandLineArgs.Skip(1).ToArray
         ' The process ends unless the arguments, joined with single spaces, read exactly this
@@ -12,6 +12,9 @@ Public Class Form1
 
         ' Double buffering stops the grid flickering on each repaint.
         Me.DoubleBuffered = True
+
+        ptA = New Point(25, 25) : ptB = New Point(225, 25) : ptC = New Point(225, 225) : ptD = New Point(25, 225)
+        ptE = New Point(75, 175) : ptF = New Point(125, 125) : ptG = New Point(175, 75) : ptH = New Point(125, 225) : ptI = New Point(175, 175) : ptJ = New Point(225, 125)
 
         dt.Columns.Add("type")
         dt.Columns.Add("coordinates")
@@ -73,8 +76,8 @@ Public Class Form1
         ' squares, 5 parallelogram, 6 trapezia, 7 congruent. Adding a type earlier or reordering
         ' rows shifts every case.
         Dim dv As New DataView(dt, "", Nothing, DataViewRowState.CurrentRows)
-        ComboBox1.DataSource = dv.ToTable(True, "type")
         ComboBox1.DisplayMember = "type"
+        ComboBox1.DataSource = dv.ToTable(True, "type")
 
     End Sub
 
@@ -209,8 +212,8 @@ Public Class Form1
         ' Doubling single quotes keeps a quote in a type name from ending the filter's string
         ' literal.
         Dim dv As New DataView(dt, "type = '" & ComboBox1.Text.Replace("'", "''") & "'", Nothing, DataViewRowState.CurrentRows)
-        ListBox1.DataSource = dv
         ListBox1.DisplayMember = "coordinates"
+        ListBox1.DataSource = dv
     End Sub
 
     Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
