@@ -306,6 +306,7 @@ Partial Class calculator
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoSize = True
         Me.Controls.Add(Me.backspaceButton)
         Me.Controls.Add(Me.multiplicationButton)
         Me.Controls.Add(Me.divisionButton)
