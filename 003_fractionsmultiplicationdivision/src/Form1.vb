@@ -201,6 +201,6 @@ Public Class Form1
     Private Sub Panel1_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles Panel1.Scroll
         ' AutoScrollPosition.Y is negative when scrolled. Each 80 pixel band maps to an even
         ' index, two entries in steps per drawn step.
-        Me.Label1.Text = Me.s.steps(-Me.Panel1.AutoScrollPosition.Y \ 80 * 2)
+        Me.Label1.Text = Me.s.steps((-Me.Panel1.AutoScrollPosition.Y \ 80) * 2)
     End Sub
 End Class
