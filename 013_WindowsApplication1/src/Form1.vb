@@ -12,18 +12,18 @@ Public Class Form1
         parallelogram
     End Enum
 
-    Public ptA As Point
-    Public ptB As Point
-    Public ptC As Point
-    Public ptD As Point
-    Public ptE As Point
-    Public ptF As Point
-    Public ptG As Point
-    Public ptH As Point
-    Public ptI As Point
-    Public ptJ As Point
+    Public ptA As New Point(25, 75)
+    Public ptB As New Point(225, 75)
+    Public ptC As New Point(225, 275)
+    Public ptD As New Point(25, 275)
+    Public ptE As New Point(75, 225)
+    Public ptF As New Point(125, 175)
+    Public ptG As New Point(175, 125)
+    Public ptH As New Point(125, 275)
+    Public ptI As New Point(175, 225)
+    Public ptJ As New Point(225, 175)
 
-    Private shapes() As Size ' defines the width (x) and height (y) of each shape
+    Private shapes() As Size = {New Size(8, 8), New Size(16, 8), New Size(6, 11), New Size(15, 6), New Size(16, 6)} ' defines the width (x) and height (y) of each shape
     Private currentShape As targetShapes
 
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles Me.Load

@@ -11,7 +11,9 @@ Public Class piece
     ''' A negative result means the high bit is set, which means the key is down when the call is
     ''' made.
     ''' </summary>
-    Private Declare Function GetAsyncKeyState Lib "user32" Alias "GetAsyncKeyState" (ByVal vkey As Integer) As Short
+    Private Function GetAsyncKeyState(ByVal vkey As Integer) As Short
+        Return If((Control.ModifierKeys And Keys.Shift) = Keys.Shift, Short.MinValue, 0S)
+    End Function
     Const VK_LSHIFT As Integer = &HA0
     Const VK_RSHIFT As Integer = &HA1
 
@@ -31,11 +33,10 @@ Public Class piece
     Public Property PointsTo() As String
 
     ''' <summary>
-    ''' Sending WM_NCLBUTTONDOWN with HT_CAPTION makes Windows treat the press as a title-bar press,
-    ''' so the system moves the control.
+    ''' Where the left button went down on the piece: moving the mouse with it held moves the piece
+    ''' by the same amount.
     ''' </summary>
-    Const HT_CAPTION As Integer = 2
-    Const WM_NCLBUTTONDOWN As Integer = &HA1
+    Private dragFrom As Point
 
     '1. Rotates arbitrary point by angle theta counterclockwise.
     Private Function Rotate(ByVal p As Point, ByVal theta As Single) As Point
@@ -53,12 +54,12 @@ Public Class piece
         Me.DoubleBuffered = True
         ' The outline is shifted by (-25,-75). Setting initialShape to True tells the paint code
         ' to subtract the same amounts. Every point is joined by a straight line, with one type
-        ' taken per point.
+        ' taken per point; the last one also closes the figure.
         Me.Region = New Region(New System.Drawing.Drawing2D.GraphicsPath( _
             Array.ConvertAll(piecePoints, _
                 Function(p) New Point(p.X - 25, p.Y - 75) _
             ), _
-            ppts.Take(piecePoints.Count()).ToArray _
+            ppts.Take(piecePoints.Count() - 1).Concat({CByte(129)}).ToArray _
         ))
         Me.BackColor = Color.SteelBlue
         initialShape = True
@@ -209,7 +210,7 @@ Public Class piece
 
             ' The region no longer carries the (-25,-75) shift, which is why initialShape is
             ' cleared below.
-            Me.Region = New Region(New System.Drawing.Drawing2D.GraphicsPath(piecePoints, ppts.Take(piecePoints.Count()).ToArray))
+            Me.Region = New Region(New System.Drawing.Drawing2D.GraphicsPath(piecePoints, ppts.Take(piecePoints.Count() - 1).Concat({CByte(129)}).ToArray))
             Me.Location = originalLocation
 
             ' IndexOf gives -1 for an unknown name. With Shift held this becomes NW, otherwise it
@@ -245,17 +246,18 @@ Public Class piece
                 x.SuspendLayout()
             Next
             Me.BringToFront()
-            ' Capture is released before the caption message so Windows can run its own move loop,
-            ' which returns once the drag ends.
-            Me.Capture = False
-            'Windows method. See: http://stackoverflow.com/questions/1593950/default-behavior-on-winforms-dragging-dropping
-            Me.WndProc(Message.Create(Me.Handle, WM_NCLBUTTONDOWN, New IntPtr(HT_CAPTION), IntPtr.Zero))
+            dragFrom = e.Location
         End If
         For Each x As PictureBox In Me.FindForm.Controls.OfType(Of PictureBox)()
             x.ResumeLayout()
         Next
 
         MyBase.OnMouseDown(e)
+    End Sub
+
+    Protected Overrides Sub OnMouseMove(ByVal e As MouseEventArgs)
+        If e.Button = Windows.Forms.MouseButtons.Left Then Me.Location = New Point(Left + e.X - dragFrom.X, Top + e.Y - dragFrom.Y)
+        MyBase.OnMouseMove(e)
     End Sub
 
 End Class
