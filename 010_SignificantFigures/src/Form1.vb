@@ -74,6 +74,8 @@ Public Class Form1
         If CInt(arr(NewIndex).ToString) >= 5 Then
             arr = arr.Take(NewIndex).ToArray
             addOne(arr)
+            ' A carry out of the first digit adds a place: the point and the end move one right.
+            If arr.Length > NewIndex Then IndexOfDecimalPoint += 1 : NewIndex += 1
         Else
             arr = arr.Take(NewIndex).ToArray
         End If
