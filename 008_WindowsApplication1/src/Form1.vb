@@ -134,7 +134,9 @@ EVALUATE_THIS:
         Dim lstMatches = regex.Matches(TransparentRichTextBox1.Text).Cast(Of Match).ToArray
 
         ' Walks the matches from the end because each replacement drops the caret and shifts every
-        ' later index. Earlier indexes stay valid.
+        ' later index. Earlier indexes stay valid. Each replacement raises TextChanged again, so the
+        ' handler is off until the loop ends.
+        RemoveHandler TransparentRichTextBox1.TextChanged, AddressOf TransparentRichTextBox1_TextChanged
         For i As Integer = lstMatches.Count - 1 To 0 Step -1
             TransparentRichTextBox1.SelectionStart = lstMatches(i).Index
             TransparentRichTextBox1.SelectionLength = lstMatches(i).Length
@@ -144,5 +146,6 @@ EVALUATE_THIS:
             TransparentRichTextBox1.SelectedText = lstMatches(i).Groups(1).Value
             TransparentRichTextBox1.SelectionCharOffset = 0
         Next
+        AddHandler TransparentRichTextBox1.TextChanged, AddressOf TransparentRichTextBox1_TextChanged
     End Sub
 End Class
