@@ -38,6 +38,8 @@ Module Pupil
 
     ''' <summary>Shows the form as the menu-started program would and lets it settle.</summary>
     Function Open(Of T As Form)(form As T) As T
+        ' The real pointer waits in the screen's corner, so the display's own mouse moves play no part.
+        Cursor.Position = Point.Empty
         form.Show()
         Settle()
         Return form
