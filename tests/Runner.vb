@@ -71,6 +71,16 @@ Module Pupil
         Raise(control, "MouseClick", e)
     End Sub
 
+    ''' <summary>What the control's Paint draws, on a white sheet of its client size.</summary>
+    Function Painted(control As Control) As Bitmap
+        Dim sheet As New Bitmap(control.ClientSize.Width, control.ClientSize.Height)
+        Using g = Graphics.FromImage(sheet)
+            g.Clear(Color.White)
+            Raise(control, "Paint", New PaintEventArgs(g, New Rectangle(Point.Empty, sheet.Size)))
+        End Using
+        Return sheet
+    End Function
+
     ''' <summary>Types each character: KeyPress, and the character goes into the box unless a handler stops it.</summary>
     Sub Type(box As TextBoxBase, text As String)
         For Each c In text
@@ -114,3 +124,15 @@ Module Pupil
     End Function
 
 End Module
+
+''' <summary>A Random that gives back the listed numbers in turn, so a form draws known values.</summary>
+Class Scripted
+    Inherits Random
+    Private ReadOnly values As Queue(Of Integer)
+    Sub New(ParamArray values As Integer())
+        Me.values = New Queue(Of Integer)(values)
+    End Sub
+    Public Overrides Function [Next](minValue As Integer, maxValue As Integer) As Integer
+        Return values.Dequeue()
+    End Function
+End Class

@@ -3,18 +3,6 @@ Imports Significant_Figures
 
 Public Class FormTests
 
-    ''' <summary>A Random that gives back the listed numbers in turn, so New draws a known question.</summary>
-    Private Class Scripted
-        Inherits Random
-        Private ReadOnly values As Queue(Of Integer)
-        Sub New(ParamArray values As Integer())
-            Me.values = New Queue(Of Integer)(values)
-        End Sub
-        Public Overrides Function [Next](minValue As Integer, maxValue As Integer) As Integer
-            Return values.Dequeue()
-        End Function
-    End Class
-
     ''' <summary>Clicks New with the draws: number, prefix index, figures and, for a whole number, the place of the point.</summary>
     Private Function NewQuestion(form As Form1, ParamArray draws As Integer()) As String
         GetType(Form1).GetField("r", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(form, New Scripted(draws))

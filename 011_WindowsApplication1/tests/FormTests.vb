@@ -3,18 +3,6 @@ Imports WindowsApplication1
 
 Public Class FormTests
 
-    ''' <summary>A Random that gives back the listed numbers in turn, so New draws a known target.</summary>
-    Private Class Scripted
-        Inherits Random
-        Private ReadOnly values As Queue(Of Integer)
-        Sub New(ParamArray values As Integer())
-            Me.values = New Queue(Of Integer)(values)
-        End Sub
-        Public Overrides Function [Next](minValue As Integer, maxValue As Integer) As Integer
-            Return values.Dequeue()
-        End Function
-    End Class
-
     Private Function Test(form As Form1, guess As String) As String()
         form.TextBox1.Clear()
         Pupil.Type(form.TextBox1, guess)

@@ -4,18 +4,9 @@ Public Class FormTests
 
     Private ReadOnly SteelBlue As Integer = Color.SteelBlue.ToArgb(), Green As Integer = Color.LimeGreen.ToArgb(), Red As Integer = Color.Red.ToArgb()
 
-    ''' <summary>What the form paints, as a picture of its client area.</summary>
-    Private Function Picture(form As Form1) As Bitmap
-        Dim shot As New Bitmap(form.ClientSize.Width, form.ClientSize.Height)
-        Using g = Graphics.FromImage(shot)
-            Pupil.Raise(form, "Paint", New PaintEventArgs(g, New Rectangle(Point.Empty, shot.Size)))
-        End Using
-        Return shot
-    End Function
-
     ''' <summary>The colours painted at the points, as ARGB values.</summary>
     Private Function Colours(form As Form1, ParamArray points As Integer()()) As Integer()
-        Using shot = Picture(form)
+        Using shot = Pupil.Painted(form)
             Return points.Select(Function(p) shot.GetPixel(p(0), p(1)).ToArgb()).ToArray()
         End Using
     End Function

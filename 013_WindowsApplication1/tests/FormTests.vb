@@ -3,16 +3,6 @@ Imports WindowsApplication1
 
 Public Class FormTests
 
-    ''' <summary>What the control paints, on a white sheet.</summary>
-    Private Function Drawn(control As Control) As Bitmap
-        Dim sheet As New Bitmap(control.Width, control.Height)
-        Using g = Graphics.FromImage(sheet)
-            g.Clear(Color.White)
-            Pupil.Raise(control, "Paint", New PaintEventArgs(g, New Rectangle(Point.Empty, control.Size)))
-        End Using
-        Return sheet
-    End Function
-
     ''' <summary>The pupil waits longer than a double-click before pressing the piece again.</summary>
     Private Function Later(piece As piece) As piece
         piece.lastClicked = Environment.TickCount - SystemInformation.DoubleClickTime - 1
@@ -28,7 +18,7 @@ Public Class FormTests
 
     ''' <summary>The piece's number is painted well inside the scan lines Mono clips the piece to.</summary>
     Private Function NumberInside(piece As piece) As Boolean
-        Dim sheet = Drawn(piece)
+        Dim sheet = Pupil.Painted(piece)
         Dim scans = piece.Region.GetRegionScans(New Drawing2D.Matrix())
         Dim inside = Function(x As Integer, y As Integer) scans.Any(Function(r) r.Contains(x, y))
         For x = 4 To sheet.Width - 5
@@ -54,7 +44,7 @@ Public Class FormTests
                 Pupil.Settle()
                 Assert.Equal(Enumerable.Range(0, 5).Select(Function(n) n = i), items.Select(Function(item) item.Checked))
                 Assert.Equal((cells(i) + 13) * 25, form.ClientSize.Width)
-                Dim sheet = Drawn(form)
+                Dim sheet = Pupil.Painted(form)
                 Assert.Equal(Color.SteelBlue.ToArgb(), sheet.GetPixel(firstCorner(i).X * 25, firstCorner(i).Y * 25).ToArgb())
                 Assert.Equal(i = 0, sheet.GetPixel(15 * 25, 3 * 25).ToArgb() = Color.SteelBlue.ToArgb()) ' the square's top edge
                 Assert.All(pieces, Sub(p) Assert.Equal(New Point(25, 75), p.Location))

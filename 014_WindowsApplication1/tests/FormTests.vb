@@ -19,15 +19,6 @@ Public Class FormTests
         Next
     End Sub
 
-    ''' <summary>Paints the panel into a bitmap.</summary>
-    Private Function Shot(panel As Panel) As Bitmap
-        Dim bmp As New Bitmap(panel.Width, panel.Height)
-        Using g = Graphics.FromImage(bmp)
-            Pupil.Raise(panel, "Paint", New PaintEventArgs(g, panel.ClientRectangle))
-        End Using
-        Return bmp
-    End Function
-
     ''' <summary>Whether a pixel strong in the colour's main channel (the red shape, green line, blue image) lies within 2 px of grid point (x, y).</summary>
     Private Function Seen(bmp As Bitmap, colour As Color, x As Double, y As Double) As Boolean
         Dim px = CInt(225 + 25 * x), py = CInt(275 - 25 * y)
@@ -42,7 +33,7 @@ Public Class FormTests
 
     ''' <summary>Whether the blue image passes every grid point (x, y) given.</summary>
     Private Function Blue(panel As Panel, ParamArray points As Double()) As Boolean
-        Dim bmp = Shot(panel)
+        Dim bmp = Pupil.Painted(panel)
         Return Enumerable.Range(0, points.Length \ 2).All(Function(i) Seen(bmp, Color.Blue, points(2 * i), points(2 * i + 1)))
     End Function
 
@@ -70,18 +61,18 @@ Public Class FormTests
             For Each panel As Panel In {form.Rotation1, form.Reflection1, form.Enlargement1, form.Translation1}
                 panel.BringToFront()
                 ClickPoint(panel, 1, 1, 5, 1)
-                Assert.False(Seen(Shot(panel), Color.Red, 3, 1))             'two points are only dots
+                Assert.False(Seen(Pupil.Painted(panel), Color.Red, 3, 1))    'two points are only dots
                 Assert.True(panel.ContextMenuStrip.Enabled)
                 ClickPoint(panel, 1, 4)
-                Assert.True(Seen(Shot(panel), Color.Red, 3, 1))              'three join into the red shape
+                Assert.True(Seen(Pupil.Painted(panel), Color.Red, 3, 1))     'three join into the red shape
                 ClickPoint(panel, 5, 1)
-                Assert.False(Seen(Shot(panel), Color.Red, 3, 1))             'a second click removes the point
+                Assert.False(Seen(Pupil.Painted(panel), Color.Red, 3, 1))    'a second click removes the point
                 Pupil.Raise(panel, "MouseMove", New MouseEventArgs(MouseButtons.None, 0, 237, 262, 0))
                 Assert.Equal(Cursors.Default, panel.Cursor)            'between gridlines: no hand, no point
                 ClickPoint(panel, 5, 1)
                 panel.ContextMenuStrip.Items(0).PerformClick()
                 Pupil.Settle()
-                Dim bmp = Shot(panel)
+                Dim bmp = Pupil.Painted(panel)
                 Assert.False(Seen(bmp, Color.Red, 1, 1) OrElse Seen(bmp, Color.Red, 5, 1) OrElse Seen(bmp, Color.Red, 1, 4))
             Next
         End Using
@@ -122,7 +113,7 @@ Public Class FormTests
             r.cboLine.SelectedIndex = 3
             Assert.True(Blue(r, -4, -1, -4, -3, -6, -1))               'y = -x + 1
             r.nudIntersection.DownButton() : r.nudIntersection.DownButton()
-            Dim bmp = Shot(r)                                          'the mirror line y = -x - 1 in green
+            Dim bmp = Pupil.Painted(r)                                          'the mirror line y = -x - 1 in green
             Assert.True({-7, -3, 0, 3, 5}.All(Function(x) Seen(bmp, Color.Lime, x, -x - 1)))
             Assert.True(Blue(r, -6, -3, -6, -5, -8, -3))
         End Using

@@ -6,14 +6,11 @@ Namespace System.Data.OleDb
 
     Public Class OleDbConnection
 
-        Public ReadOnly Property ConnectionString As String
-
+        ' A SELECT without FROM reads no text file in the Data Source folder, so the connection
+        ' string names nothing to be read and there is nothing to open or close.
         Public Sub New(connectionString As String)
-            Me.ConnectionString = connectionString
         End Sub
 
-        ' A SELECT without FROM reads no text file in the Data Source folder, so there is nothing to
-        ' open or close.
         Public Sub Open()
         End Sub
 
