@@ -124,7 +124,7 @@ EVALUATE_THIS:
         ' more: 0.001 gives "1 * 10^-3".
         Dim x2 = srcValue.ToString.TrimEnd("0", ".")
 
-        Return x2 & " * 10^" & If(x2.Contains("."), (-(ctr - 1)).ToString, (-(ctr - 2)).ToString)
+        Return x2 & " * 10^" & If(srcValue = 10, (-(ctr - 2)).ToString, (-(ctr - 1)).ToString)
 
     End Function
 

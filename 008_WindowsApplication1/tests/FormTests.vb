@@ -52,6 +52,8 @@ Public Class FormTests
             Assert.Equal("250cm divided by (1 * 102) = (2.5 * 100)m" & Environment.NewLine & "(2.5 * 100)m times (1 * 10-3) = (2.5 * 10-3)km", working)
             Assert.Equal({"2:7", "0:7", "0:7", "-:7", "3:7", "-:7", "3:7"}, Raised(form.TransparentRichTextBox1))
             Assert.Equal(working, Convert(form, "abc", "Metre (m)", "Millimetre (mm)"))
+            Assert.Equal("5mm divided by (1 * 103) = (5 * 10-3)m" & Environment.NewLine & "(5 * 10-3)m times (1 * 100) = (5 * 10-3)m",
+                         Convert(form, "5", "Millimetre (mm)", "Metre (m)"))
         End Using
     End Sub
 

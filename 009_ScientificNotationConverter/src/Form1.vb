@@ -61,7 +61,7 @@ Public Class Form1
 
             ' 0.1 lands on exactly 10, trimmed to "1", so one step is dropped: "1 * 10^-1". 0.025
             ' gives "2.5 * 10^-2".
-            If displayValue.Contains(".") Then
+            If srcValue <> 10 Then
                 displayPower = (-(powerOf10 - 1)).ToString
             Else
                 displayPower = (-(powerOf10 - 2)).ToString

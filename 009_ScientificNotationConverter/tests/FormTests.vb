@@ -14,6 +14,8 @@ Public Class FormTests
         Using form = Pupil.Open(New Form1)
             Assert.Equal("1.234 * 10^3", Press(form, form.Button2, "1234"))
             Assert.Equal("2.5 * 10^-2", Press(form, form.Button2, "0.025"))
+            Assert.Equal("1 * 10^-1", Press(form, form.Button2, "0.1"))
+            Assert.Equal("5 * 10^-1", Press(form, form.Button2, "0.5"))
             Assert.Equal("Invalid input.", Press(form, form.Button2, "abc"))
         End Using
     End Sub
@@ -31,7 +33,7 @@ Public Class FormTests
     <Fact>
     Public Sub SNToNumberSaysInvalidInputForTextAndWhatCannotBeWorkedOut()
         Using form = Pupil.Open(New Form1)
-            For Each typed In {"abc", "1+", "1/0"}
+            For Each typed In {"abc", "1+", "1/0", "1E400", "1E308*10", "(-8)^0.5"}
                 Assert.Equal("Invalid input.", Press(form, form.Button1, typed))
             Next
         End Using
