@@ -5,7 +5,8 @@ Imports System.Text.RegularExpressions
 ' here and Mono's System.Data does not implement OLE DB. Only what 009's Form1 calls:
 ' ExecuteScalar of "SELECT <expression>", evaluated as Jet does: numbers (also in E notation), + -
 ' * /, ^ as power, brackets and unary minus, ^ before unary minus before * / before + -, each
-' from the left. What it can't evaluate raises OleDbException.
+' from the left. What it can't evaluate, a number too large for a Double and a result that is not
+' a finite number raise OleDbException.
 Namespace System.Data.OleDb
 
     Public Class OleDbCommand
@@ -23,6 +24,7 @@ Namespace System.Data.OleDb
             Dim value = Sum()
             SkipSpaces()
             If pos < sql.Length Then Throw New OleDbException("Syntax error in query expression at '" & sql.Substring(pos) & "'.")
+            If Double.IsNaN(value) OrElse Double.IsInfinity(value) Then Throw New OleDbException("Overflow")
             Return value
         End Function
 
@@ -78,7 +80,9 @@ Namespace System.Data.OleDb
             Dim number = New Regex("\G(\d+\.?\d*|\.\d+)([eE][+-]?\d+)?").Match(sql, pos)
             If Not number.Success Then Throw New OleDbException("Syntax error (missing operand) in query expression.")
             pos += number.Length
-            Return Double.Parse(number.Value, CultureInfo.InvariantCulture)
+            Dim parsed As Double
+            If Not Double.TryParse(number.Value, NumberStyles.Float, CultureInfo.InvariantCulture, parsed) OrElse Double.IsInfinity(parsed) Then Throw New OleDbException("Overflow")
+            Return parsed
         End Function
 
         ' Skips spaces and takes the word or sign if it comes next.
