@@ -74,8 +74,12 @@ Public Class Form1
         If CInt(arr(NewIndex).ToString) >= 5 Then
             arr = arr.Take(NewIndex).ToArray
             addOne(arr)
-            ' A carry out of the first digit adds a place: the point and the end move one right.
-            If arr.Length > NewIndex Then IndexOfDecimalPoint += 1 : NewIndex += 1
+            ' A carry out of the first digit adds a place: the point, the end and the old first figure
+            ' move one right.
+            If arr.Length > NewIndex Then IndexOfDecimalPoint += 1 : NewIndex += 1 : IndexOfFirstNonzero += 1
+            ' A carry into a new first figure keeps one figure too many, which goes if it lies past the
+            ' point: 0.0996 to 2 figures gives 0.100, then 0.10, and 99.97 to 3 gives 100.0, then 100.
+            If Array.FindIndex(arr, Function(c As Char) c <> "."c And c <> "0"c) < IndexOfFirstNonzero And IndexOfDecimalPoint < NewIndex - 1 Then NewIndex -= 1 : arr = arr.Take(NewIndex).ToArray
         Else
             arr = arr.Take(NewIndex).ToArray
         End If

@@ -37,6 +37,8 @@ Public Class FormTests
     <InlineData(123456789, 2, 4, -1, "0.0123456789", "0.01235")>
     <InlineData(997259239, 0, 2, 5, "99725.9239", "100000")>
     <InlineData(999997, 0, 5, 5, "99999.7", "100000")>
+    <InlineData(997733400, 2, 2, -1, "0.0997733400", "0.10")>
+    <InlineData(99975, 0, 3, 2, "99.975", "100")>
     Public Sub AnswersRoundToTheFiguresAsked(number As Integer, prefix As Integer, figures As Integer, point As Integer, question As String, answer As String)
         Using form = Pupil.Open(New Form1)
             Assert.Equal(String.Format("Write: {0} to {1} Significant Figures", question, figures), NewQuestion(form, number, prefix, figures, point))
