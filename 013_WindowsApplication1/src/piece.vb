@@ -186,8 +186,8 @@ Public Class piece
 
             Dim originalLocation As Point = Me.Location
             ' Once a rotation has renormalised the points, the minimum is 0,0. Only the first
-            ' rotation moves Location by the original minimum.
-            Dim offsetLocation As New Point(piecePoints.Min(Function(p)p.X), piecePoints.Min(Function(p)p.Y))
+            ' rotation moves Location by the original minimum, less the region's (25,75) shift.
+            Dim offsetLocation As New Point(findOffsetX(), findOffsetY())
             originalLocation.Offset(offsetLocation)
 
             '4.1 Check to see if shift key is pressed. In Windows, when this is true (8000), 

@@ -79,6 +79,12 @@ Public Class FormTests
     Public Sub ClickSelectsAPieceAndDoubleClickTurnsIt45DegreesShiftAnticlockwise()
         Using form = Pupil.Open(New Form1)
             Dim seven = Later(form.PictureBox7)
+            Dim covered = Function()
+                              Dim box = seven.Region.GetBounds(seven.CreateGraphics())
+                              box.Offset(seven.Location)
+                              Return box
+                          End Function
+            Dim start = covered()
             Assert.True(NumberInside(seven))
             Pupil.ClickAt(seven, 170, 170)
             Assert.Equal("SE", seven.PointsTo)
@@ -100,6 +106,7 @@ Public Class FormTests
             End Try
             Assert.Equal("SE", seven.PointsTo)
             Assert.Equal({New Point(100, 0), New Point(100, 100), New Point(0, 100), New Point(100, 0)}, seven.piecePoints)
+            Assert.Equal(start, covered()) ' turned and turned back, it lies where it lay
             Assert.True(NumberInside(seven))
         End Using
     End Sub
