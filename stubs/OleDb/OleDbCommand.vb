@@ -81,7 +81,7 @@ Namespace System.Data.OleDb
             If Not number.Success Then Throw New OleDbException("Syntax error (missing operand) in query expression.")
             pos += number.Length
             Dim parsed As Double
-            If Not Double.TryParse(number.Value, NumberStyles.Float, CultureInfo.InvariantCulture, parsed) OrElse Double.IsInfinity(parsed) Then Throw New OleDbException("Overflow")
+            If Not Double.TryParse(number.Value, NumberStyles.Float, CultureInfo.InvariantCulture, parsed) Then Throw New OleDbException("Overflow")
             Return parsed
         End Function
 
