@@ -15,9 +15,11 @@ Public Class Form1
         End If
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        If (ListBox1.Items.Count = 0) Then Exit Sub
         MsgBox(CType(ListBox1.Items, System.Collections.IEnumerable).Cast(Of String).Average(Function(c) CDec(c)))
     End Sub
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        If (ListBox1.Items.Count = 0) Then Exit Sub
         ' Sorting by numeric value puts "10" after "9".
         Dim arr() As String = CType(ListBox1.Items, System.Collections.IEnumerable).Cast(Of String).OrderBy(Function(c) CDec(c)).ToArray
         If (ListBox1.Items.Count Mod 2 = 1) Then
@@ -29,15 +31,16 @@ Public Class Form1
         End If
     End Sub
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        If (ListBox1.Items.Count = 0) Then Exit Sub
         Dim arr() As String = CType(ListBox1.Items, System.Collections.IEnumerable).Cast(Of String).OrderBy(Function(c) CDec(c)).ToArray
-        ' Each entry is counted by text equality, so {"1","2","2"} gives {1,2,2}.
-        Dim cnt() As Integer = Array.ConvertAll(Of String, Integer)(arr, Function(s1) arr.Count(Function(s2) s2 = s1))
+        ' Each entry is counted by value, so {"1","2","2.0"} gives {1,2,2}.
+        Dim cnt() As Integer = Array.ConvertAll(Of String, Integer)(arr, Function(s1) arr.Count(Function(s2) CDec(s2) = CDec(s1)))
         Dim Modes As New List(Of String)
         Dim str As String = ""
         For i As Integer = 0 To cnt.GetUpperBound(0)
             If (cnt(i) = cnt.Max) Then
                 ' A tied value appears once per occurrence, so this keeps each mode listed once.
-                If Not (Modes.Contains(arr(i))) Then
+                If Not (Modes.Exists(Function(m) CDec(m) = CDec(arr(i)))) Then
                     Modes.Add(arr(i))
                     str &= String.Concat(arr(i), ", ")
                 End If

@@ -21,6 +21,15 @@ Public Class FormTests
     End Sub
 
     <Fact>
+    Public Sub MeanMedianAndModeOfAnEmptyListShowNoMessage()
+        Using form = Pupil.Open(New Form1)
+            For Each button In {form.Button1, form.Button2, form.Button3}
+                Assert.Empty(Pupil.Dialogs(Sub() Pupil.Click(button)))
+            Next
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub DoubleClickRemovesTheNumberUnderTheMouse()
         Using form = Enter(Pupil.Open(New Form1), "7", "8", "9")
             Dim second = form.ListBox1.GetItemRectangle(1)
