@@ -36,6 +36,10 @@ Public Class Form1
     Private Function getScientificNotation(ByVal srcValue As Decimal) As String
         Dim powerOf10 = 1
 
+        ' Zero would never reach ten below, and a negative value only grows more negative.
+        If srcValue = 0 Then Return "0 * 10^0"
+        If srcValue < 0 Then Return "-" & getScientificNotation(-srcValue)
+
         ' Each division moves one digit into the exponent, e.g. 1234 gives 1.234 after three
         ' steps, with powerOf10 at 4, so "1.234 * 10^3".
         If srcValue >= 1 Then

@@ -16,6 +16,8 @@ Public Class FormTests
             Assert.Equal("2.5 * 10^-2", Press(form, form.Button2, "0.025"))
             Assert.Equal("1 * 10^-1", Press(form, form.Button2, "0.1"))
             Assert.Equal("5 * 10^-1", Press(form, form.Button2, "0.5"))
+            Assert.Equal("-1.234 * 10^3", Press(form, form.Button2, "-1234"))
+            Assert.Equal("0 * 10^0", Press(form, form.Button2, "0"))
             Assert.Equal("Invalid input.", Press(form, form.Button2, "abc"))
         End Using
     End Sub
