@@ -97,6 +97,7 @@ Public Class Form1
         ' unchanged.
         If Decimal.TryParse(TextBox1.Text, value) AndAlso value > 0 Then
 
+            If PictureBox1.Image IsNot Nothing Then PictureBox1.Image.Dispose()
             PictureBox1.Image = Nothing
 
             Dim bmp As Bitmap = Nothing
@@ -185,18 +186,21 @@ Public Class Form1
                     p1.CustomEndCap = New Drawing2D.CustomLineCap(arrowPath, Nothing)
                     p2.CustomStartCap = New Drawing2D.CustomLineCap(arrowPath, Nothing)
 
-                    For i = 0 To v.GetUpperBound(0) - 1
+                    Using brush1 = New SolidBrush(Color.FromName(p1.Color.Name)), brush2 = New SolidBrush(Color.FromName(p2.Color.Name))
+                        For i = 0 To v.GetUpperBound(0) - 1
 
-                        graphics1.DrawCurve(p1, {linePoints(i, 0), New Point(linePoints(i, 0).X + 12, 23), New Point(linePoints(i, 0).X + 32, 23), linePoints(i, 1)})
-                        ' The factor for the gap to the right of unit v(i).
-                        Dim n = factors(Array.IndexOf(measurements, v(i))).ToString()
-                        Dim b = graphics1.MeasureString(n, Font)
-                        graphics1.DrawString("* " + n, Font, New SolidBrush(Color.FromName(p1.Color.Name)), (linePoints(i, 0).X + 16) - b.Width / 2, 15 - b.Height / 2)
+                            graphics1.DrawCurve(p1, {linePoints(i, 0), New Point(linePoints(i, 0).X + 12, 23), New Point(linePoints(i, 0).X + 32, 23), linePoints(i, 1)})
+                            ' The factor for the gap to the right of unit v(i).
+                            Dim n = factors(Array.IndexOf(measurements, v(i))).ToString()
+                            Dim b = graphics1.MeasureString(n, Font)
+                            graphics1.DrawString("* " + n, Font, brush1, (linePoints(i, 0).X + 16) - b.Width / 2, 15 - b.Height / 2)
 
-                        graphics1.DrawCurve(p2, {New Point(linePoints(i, 0).X, 50), New Point(linePoints(i, 0).X + 12, 57), New Point(linePoints(i, 0).X + 32, 57), New Point(linePoints(i, 1).X, 50)})
-                        graphics1.DrawString("/ " + n, Font, New SolidBrush(Color.FromName(p2.Color.Name)), (linePoints(i, 0).X + 16) - b.Width / 2, 65 - b.Height / 2)
+                            graphics1.DrawCurve(p2, {New Point(linePoints(i, 0).X, 50), New Point(linePoints(i, 0).X + 12, 57), New Point(linePoints(i, 0).X + 32, 57), New Point(linePoints(i, 1).X, 50)})
+                            graphics1.DrawString("/ " + n, Font, brush2, (linePoints(i, 0).X + 16) - b.Width / 2, 65 - b.Height / 2)
 
-                    Next
+                        Next
+                    End Using
+                    graphics1.Dispose()
 
                 End If
 
@@ -254,16 +258,17 @@ Public Class Form1
 
     Private Function formatNumber(number As Decimal) As String
 
-        Dim numberStr = number.ToString()
-        Dim whole As Long = numberStr.Split("."c)(0)
+        Dim numberStr = number.ToString(Globalization.CultureInfo.InvariantCulture)
+        Dim whole As Decimal = numberStr.Split("."c)(0)
         Dim fraction As Decimal = number - whole
         ' For example, 1234.500 gives "0.500", then ".500", and after the trailing zeros are
         ' trimmed ".5", so the result is "1,234.5".
         Dim fractionStr = fraction.ToString().TrimStart("0"c)
         'trim zeros from end of fraction
         While fractionStr.EndsWith("0") : fractionStr = fractionStr.Substring(0, fractionStr.Length - 1) : End While
-        ' A zero fraction trims down to "." or "", and neither should be shown.
-        If fractionStr = "." Then fractionStr = ""
+        ' A zero fraction trims down to the decimal separator alone or to "", and neither should be
+        ' shown.
+        If fractionStr = Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator Then fractionStr = ""
         Dim formattedNbr = whole.ToString("n0") + If(fractionStr = "", "", fractionStr)
         If formattedNbr.EndsWith(".00") Then formattedNbr = formattedNbr.Substring(0, formattedNbr.Length - 3)
         Return formattedNbr

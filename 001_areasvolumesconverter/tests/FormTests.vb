@@ -64,7 +64,22 @@ Public Class FormTests
             Assert.Null(form.PictureBox1.Image)
             Assert.Equal(343, form.PictureBox1.Width)
             Assert.Equal("Equals: 1.2345 m²", Convert(form, "12345", 3, 2))
+            Assert.Equal("Equals: 12,000,000,000,000,000,000 mm²", Convert(form, "12000000", 0, 4))
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub ACommaCultureReadsAndShowsTheDecimalComma()
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Using form = Pupil.Open(New Form1)
+                Assert.Equal("Equals: 1.234,7 cm²", Convert(form, "1234,7", 3, 3))
+                Assert.Equal("Equals: 15.000 cm²", Convert(form, "1,50", 2, 3))
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
     End Sub
 
 End Class
