@@ -197,6 +197,7 @@ Public Class Form1
                 Dim ptB As Point = Me.GetType.GetField("pt" & ln(0).Substring(1, 1)).GetValue(Me)
                 Dim ptC As Point = Me.GetType.GetField("pt" & ln(0).Substring(2, 1)).GetValue(Me)
                 e.Graphics.DrawLines(pnLinesATriangle, {ptA, ptB, ptC, ptA})
+                pnLinesATriangle.Dispose()
 
                 Dim pnLinesBTriangle As New Pen(Color.Red, 2)
                 pnLinesBTriangle.DashStyle = Drawing2D.DashStyle.Dot
@@ -204,7 +205,9 @@ Public Class Form1
                 Dim ptE As Point = Me.GetType.GetField("pt" & ln(1).Substring(1, 1)).GetValue(Me)
                 Dim ptF As Point = Me.GetType.GetField("pt" & ln(1).Substring(2, 1)).GetValue(Me)
                 e.Graphics.DrawLines(pnLinesBTriangle, {ptD, ptE, ptF, ptD})
+                pnLinesBTriangle.Dispose()
         End Select
+        pnLines.Dispose()
     End Sub
 
 

@@ -181,8 +181,8 @@ Public Class piece
 
     '4. When piece is clicked: either flip or rotate
     Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
-        'Determine if double-click by checking time between clicks.
-        If Environment.TickCount - lastClicked < SystemInformation.DoubleClickTime Then
+        'Determine if double-click by checking time between clicks (modulo 2^32, as the tick count wraps).
+        If ((CLng(Environment.TickCount) - lastClicked) And UInteger.MaxValue) < SystemInformation.DoubleClickTime Then
 
             Dim originalLocation As Point = Me.Location
             ' Once a rotation has renormalised the points, the minimum is 0,0. Only the first
