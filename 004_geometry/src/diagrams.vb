@@ -20,9 +20,10 @@ Public Class diagrams
             gB.FillRectangle(Brushes.White, btmB.GetBounds(GraphicsUnit.Pixel))
             For i As Integer = 0 To pts.GetUpperBound(0)
                 Dim i1 As Integer
-                If i < 4 Then i1 = i Else i1 = i - 5
+                If i < 3 Then i1 = i Else i1 = i - 5
                 gB.DrawLine(Pens.MidnightBlue, pts(i), pts(i1 + 2))
             Next
+            gB.Dispose()
             Return {btmB}
         ElseIf style = style.hexagram Then
             btmB = New Bitmap(CInt(266 / 2.443), CInt(273 / 2.443))
@@ -30,9 +31,10 @@ Public Class diagrams
             gB.FillRectangle(Brushes.White, btmB.GetBounds(GraphicsUnit.Pixel))
             For i As Integer = 0 To pts.GetUpperBound(0)
                 Dim i1 As Integer
-                If i < 5 Then i1 = i Else i1 = i - 6
+                If i < 4 Then i1 = i Else i1 = i - 6
                 gB.DrawLine(Pens.MidnightBlue, pts(i), pts(i1 + 2))
             Next
+            gB.Dispose()
             Return {btmB}
         ElseIf style = style.sequential Then
             Dim btmScrn As New Bitmap(592, 450)
@@ -42,7 +44,9 @@ Public Class diagrams
             ' array.
             ReDim Preserve pts(0 To pts.Length)
             pts(pts.GetUpperBound(0)) = pts(0)
-            g.DrawLines(New Pen(Color.MidnightBlue, 5), pts)
+            Using pen5 As New Pen(Color.MidnightBlue, 5)
+                g.DrawLines(pen5, pts)
+            End Using
             ' Bounds start inverted so the first label sets them; only the labels, not the lines,
             ' decide the crop.
             Dim T As Integer = 450
@@ -52,8 +56,10 @@ Public Class diagrams
             Dim sz1 As SizeF
             ' lblPoints must be given for this style, and OpenForms(0) needs a form to be open.
             For i As Integer = 0 To lblPoints.GetUpperBound(0)
-                sz1 = g.MeasureString("P" & (i + 1).ToString(), New Font(My.Application.OpenForms(0).Font.FontFamily, 24, FontStyle.Regular, GraphicsUnit.Pixel), New SizeF(592, 450), StringFormat.GenericTypographic)
-                g.DrawString("P" & (i + 1).ToString(), New Font(My.Application.OpenForms(0).Font.FontFamily, 24, FontStyle.Regular, GraphicsUnit.Pixel), Brushes.MidnightBlue, CSng(lblPoints(i).X - sz1.Width / 2), CSng(lblPoints(i).Y - sz1.Height / 2))
+                Using lblFont As New Font(My.Application.OpenForms(0).Font.FontFamily, 24, FontStyle.Regular, GraphicsUnit.Pixel)
+                    sz1 = g.MeasureString("P" & (i + 1).ToString(), lblFont, New SizeF(592, 450), StringFormat.GenericTypographic)
+                    g.DrawString("P" & (i + 1).ToString(), lblFont, Brushes.MidnightBlue, CSng(lblPoints(i).X - sz1.Width / 2), CSng(lblPoints(i).Y - sz1.Height / 2))
+                End Using
                 If T > lblPoints(i).Y - sz1.Height / 2 Then T = CInt(lblPoints(i).Y - sz1.Height / 2)
                 If R < lblPoints(i).X + sz1.Width Then R = CInt(lblPoints(i).X + sz1.Width)
                 If B < lblPoints(i).Y + sz1.Height Then B = CInt(lblPoints(i).Y + sz1.Height)
@@ -69,6 +75,9 @@ Public Class diagrams
             btmB = New Bitmap(W, H)
             gB = Graphics.FromImage(btmB)
             gB.DrawImage(btmScrn, btmB.GetBounds(GraphicsUnit.Pixel), New Rectangle(L, T, W, H), GraphicsUnit.Pixel)
+            gB.Dispose()
+            g.Dispose()
+            btmScrn.Dispose()
             Dim ratioA As Decimal = CDec(109 / W)
             Dim ratioB As Decimal = CDec(109 / H)
             Dim ratio As Decimal
@@ -78,6 +87,7 @@ Public Class diagrams
             Dim btmB1, btmB2 As Bitmap
             btmB1 = New Bitmap(btmB, CInt(W * ratio), CInt(H * ratio))
             btmB2 = New Bitmap(btmB, CInt(W * ratio * 3), CInt(H * ratio * 3))
+            btmB.Dispose()
             Dim btmBGuide As Bitmap() = {btmB1, btmB2}
             ' Each scaled image is centred on a white 109 by 112 or 327 by 336 canvas.
             Dim btmTmp As Bitmap() = {New Bitmap(109, 112), New Bitmap(327, 336)}
@@ -85,6 +95,8 @@ Public Class diagrams
             For i As Integer = 0 To 1
                 gTmp(i).FillRectangle(Brushes.White, btmTmp(i).GetBounds(GraphicsUnit.Pixel))
                 gTmp(i).DrawImage(btmBGuide(i), CInt((btmTmp(i).Width - btmBGuide(i).Width) / 2), CInt((btmTmp(i).Height - btmBGuide(i).Height) / 2))
+                gTmp(i).Dispose()
+                btmBGuide(i).Dispose()
             Next
             Return btmTmp
         End If
