@@ -299,10 +299,11 @@ Public Class Reflection
 
     ''' <summary>
     ''' Grid y to pixel, e.g. ir2Y(3) = rowPoints(7) = 200. Above 10 it returns a pixel at or
-    ''' above the control's edge.
+    ''' above the control's edge, and below -17 (a horizontal mirror at -4 gives down to -18) a
+    ''' pixel past the last entry of rowPoints.
     ''' </summary>
     Private Function ir2Y(ByVal y As Integer) As Integer
-        If y - 10 > 0 Then Return (0 - (y - 11)) * 25 Else Return rowPoints(Math.Abs(y - 10))
+        If y - 10 > 0 OrElse 10 - y > 27 Then Return (0 - (y - 11)) * 25 Else Return rowPoints(Math.Abs(y - 10))
     End Function
 
     Private Enum mirrorLine

@@ -229,13 +229,15 @@ Public Class Rotation
 		Return If(x < 0, Math.Abs(x), 0 - x)
 	End Function
 
+	' Rotated points reach x from -24 to 24 and y from -22 to 26, so indexes outside the 28
+	' entries, on either side, are turned into pixels directly.
 	Private Function ic2X(x As Integer) As Integer
-		Return If(x + 8 < 0, (x + 9) * 25, colPoints(x + 8))
+		Return If(x + 8 < 0 OrElse x + 8 > 27, (x + 9) * 25, colPoints(x + 8))
 	End Function
 
 	Private Function ir2Y(y As Integer) As Integer
 		' For y up to 10 the row index is 10 - y, so y = 0 gives rowPoints(10) = 275.
-		Return If(y - 10 > 0, (0 - (y - 11)) * 25, rowPoints(Math.Abs(y - 10)))
+		Return If(y - 10 > 0 OrElse 10 - y > 27, (0 - (y - 11)) * 25, rowPoints(Math.Abs(y - 10)))
 	End Function
 
 

@@ -5,7 +5,9 @@ Public Class angles
 
     Public Shared Function FindAngle(ByVal p1 As Point, ByVal p2 As Point) As Integer
         Dim ef As Integer
-        ef = Math.Round(Math.Atan((p1.Y - p2.Y) / If(p1.X - p2.X = 0, 1, (p1.X - p2.X))) * (180 / Math.PI), 0)
+        ' A vertical line divides by 0, and Atan of the infinity gives 90 or -90. Only identical
+        ' points, whose 0 / 0 has no angle, divide by 1 instead.
+        ef = Math.Round(Math.Atan((p1.Y - p2.Y) / If(p1 = p2, 1, (p1.X - p2.X))) * (180 / Math.PI), 0)
         ' Horizontal lines resolve here; identical points fall through.
         If ef = 0 Then
             If p1.X > p2.X Then Return 180

@@ -95,6 +95,13 @@ Public Class FormTests
             Assert.True(Blue(r, 1, -2, 3, -2))                         '+270
             r.nudAngle.DownButton() : r.nudAngle.DownButton()
             Assert.True(Blue(r, 1, 4, -1, 4))                          '+90
+            r.ContextMenuStrip.Items(0).PerformClick()
+            ClickPoint(r, 2, -6, 2, 10, 3, -6)
+            r.nudXCentre.Value = 4 : r.nudYCentre.Value = -6
+            Pupil.Raise(r.lblPolarity, "Click", EventArgs.Empty)
+            Assert.True(Blue(r, 4, -4, 4, -5))                         '-90 about (4, -6): (2, 10) lands on (20, -4)
+            r.nudAngle.UpButton()
+            Assert.True(Blue(r, 6, -6, 5, -6))                         '-180: (2, 10) lands on (6, -22)
         End Using
     End Sub
 
@@ -116,6 +123,10 @@ Public Class FormTests
             Dim bmp = Pupil.Painted(r)                                          'the mirror line y = -x - 1 in green
             Assert.True({-7, -3, 0, 3, 5}.All(Function(x) Seen(bmp, Color.Lime, x, -x - 1)))
             Assert.True(Blue(r, -6, -3, -6, -5, -8, -3))
+            r.ContextMenuStrip.Items(0).PerformClick()
+            ClickPoint(r, 2, 10, 2, -2, 4, -2)
+            r.cboLine.SelectedIndex = 1 : r.nudIntersection.Value = -4
+            Assert.True(Blue(r, 2, -6, 4, -6))                         'y = -4: (2, 10) lands on (2, -18)
         End Using
     End Sub
 
@@ -131,6 +142,12 @@ Public Class FormTests
             Pupil.Raise(en.lblPolarity, "Click", EventArgs.Empty)
             Assert.Equal("-", en.lblPolarity.Text)
             Assert.True(Blue(en, 1, -2, -3, -2, -3, -4, 1, -4))        '-2 from (1, 0)
+            en.ContextMenuStrip.Items(0).PerformClick()
+            ClickPoint(en, 0, 4, 2, 1, 0, 1)
+            en.nudXPosition.Value = 0
+            Pupil.Raise(en.lblPolarity, "Click", EventArgs.Empty)
+            Dim bmp = Pupil.Painted(en)                                'the edge above the centre runs up the y axis
+            Assert.True(Blue(en, 0, 8, 4, 2, 0, 2) AndAlso Not Seen(bmp, Color.Blue, -0.2, 5))
         End Using
     End Sub
 
