@@ -122,6 +122,9 @@ Public Class Enlargement
 
         e.Graphics.DrawString("x", New Font(Font.FontFamily, 7), Brushes.Black, 432, 268)
         e.Graphics.DrawString("y", New Font(Font.FontFamily, 7), Brushes.Black, 222, 8)
+        ' From here on paint stays within the plot and its 1 px rim, so the labels in the margins
+        ' are kept.
+        e.Graphics.SetClip(New Rectangle(24, 24, 403, 403))
 
         Dim x As Integer = Convert.ToInt32(nudXPosition.Value)
         Dim y As Integer = Convert.ToInt32(nudYPosition.Value)
@@ -195,8 +198,8 @@ Public Class Enlargement
         e.Graphics.DrawLine(New Pen(Color.LimeGreen, 2), ic2X(Convert.ToInt32(nudXPosition.Value)) - 8, ir2Y(Convert.ToInt32(nudYPosition.Value)), ic2X(Convert.ToInt32(nudXPosition.Value)) + 8, ir2Y(Convert.ToInt32(nudYPosition.Value)))
         e.Graphics.DrawLine(New Pen(Color.LimeGreen, 2), ic2X(Convert.ToInt32(nudXPosition.Value)), ir2Y(Convert.ToInt32(nudYPosition.Value)) - 8, ic2X(Convert.ToInt32(nudXPosition.Value)), ir2Y(Convert.ToInt32(nudYPosition.Value)) + 8)
 
-        ' Masks everything outside the grid square, hiding parts of the image that fall off the
-        ' grid. This must come after all shape drawing.
+        ' Parts of the image that fall off the grid are already cut off by the clip, which also
+        ' keeps these masks off the axis labels.
         e.Graphics.FillRectangle(New SolidBrush(SystemColors.Control), New Rectangle(0, 0, Me.Width, 24))
         e.Graphics.FillRectangle(New SolidBrush(SystemColors.Control), New Rectangle(0, 0, 24, Me.Height))
         e.Graphics.FillRectangle(New SolidBrush(SystemColors.Control), New Rectangle(0, 426, Me.Width, Me.Height - 426))

@@ -142,6 +142,9 @@ Public Class Reflection
 
         e.Graphics.DrawString("x", New Font(Font.FontFamily, 7), Brushes.Black, 432, 268)
         e.Graphics.DrawString("y", New Font(Font.FontFamily, 7), Brushes.Black, 222, 8)
+        ' From here on paint stays within the plot and its 1 px rim, so the labels in the margins
+        ' are kept.
+        e.Graphics.SetClip(New Rectangle(24, 24, 403, 403))
 
         '---------------------------------------------------------DRAW INTERSECTION POINTS-------------------------------------------------------
 
@@ -271,12 +274,12 @@ Public Class Reflection
 
         '-------------------------------------------------------------------BACKGROUND-----------------------------------------------------------
 
-        e.Graphics.FillRectangle(New SolidBrush(SystemColors.Control), New Rectangle(0, 0, Width, 24))                'Blocks the top grid and labels from start of Panel.
-        ' These strips must stay after all other drawing, since they mask gridlines, labels and
-        ' overlay segments that run past the 25 to 425 frame.
-        e.Graphics.FillRectangle(New SolidBrush(SystemColors.Control), New Rectangle(0, 0, 24, Height))               'Blocks the left grid and labels from start of Panel.
-        e.Graphics.FillRectangle(New SolidBrush(SystemColors.Control), New Rectangle(0, 426, Width, Height - 426))    'Blocks the bottom grid and labels from end of Panel.
-        e.Graphics.FillRectangle(New SolidBrush(SystemColors.Control), New Rectangle(Width - 24, 0, 24, Height))     'Blocks the right grid and labels from end of Panel.
+        e.Graphics.FillRectangle(New SolidBrush(SystemColors.Control), New Rectangle(0, 0, Width, 24))                'Blocks the top grid from start of Panel.
+        ' Overlay segments and mirror line ends that run past the 25 to 425 frame are already cut
+        ' off by the clip, which also keeps these strips off the labels.
+        e.Graphics.FillRectangle(New SolidBrush(SystemColors.Control), New Rectangle(0, 0, 24, Height))               'Blocks the left grid from start of Panel.
+        e.Graphics.FillRectangle(New SolidBrush(SystemColors.Control), New Rectangle(0, 426, Width, Height - 426))    'Blocks the bottom grid from end of Panel.
+        e.Graphics.FillRectangle(New SolidBrush(SystemColors.Control), New Rectangle(Width - 24, 0, 24, Height))     'Blocks the right grid from end of Panel.
 
         MyBase.OnPaint(e)
     End Sub
@@ -344,8 +347,8 @@ Public Class Reflection
     End Sub
 
     Private Sub nudIntersection_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ' The diagonals run across the grid from x = -8 to x = 8. Ends past the grid are covered by
-        ' the margins OnPaint fills last.
+        ' The diagonals run across the grid from x = -8 to x = 8. Ends past the grid are cut off by
+        ' the clip OnPaint sets.
         Dim m As Integer = Convert.ToInt32(nudIntersection.Value)
         dStartPointSWtoNE = New Point(ic2X(-8), ir2Y(-8 + m))         'y = x + m
         dEndPointSWtoNE = New Point(ic2X(8), ir2Y(8 + m))

@@ -139,6 +139,9 @@ Public Class Rotation
 
 		e.Graphics.DrawString("x", New Font(Font.FontFamily, 7), Brushes.Black, 432, 268)
 		e.Graphics.DrawString("y", New Font(Font.FontFamily, 7), Brushes.Black, 222, 8)
+		' From here on paint stays within the plot and its 1 px rim, so the labels in the margins
+		' are kept.
+		e.Graphics.SetClip(New Rectangle(24, 24, 403, 403))
 
 		'draws the shape
 		Dim roX As Integer = Convert.ToInt32(nudXCentre.Value)
@@ -217,8 +220,8 @@ Public Class Rotation
 
 		'clears rectangle
 		e.Graphics.FillRectangle(New SolidBrush(SystemColors.Control), New Rectangle(0, 0, Me.Width, 24))
-		' These fills cover the margins so any part of the rotated image outside the grid is
-		' hidden.
+		' Any part of the rotated image outside the grid is already cut off by the clip, which
+		' also keeps these fills off the labels.
 		e.Graphics.FillRectangle(New SolidBrush(SystemColors.Control), New Rectangle(0, 0, 24, Me.Height))
 		e.Graphics.FillRectangle(New SolidBrush(SystemColors.Control), New Rectangle(0, 426, Me.Width, Me.Height - 426))
 		e.Graphics.FillRectangle(New SolidBrush(SystemColors.Control), New Rectangle(Me.Width - 24, 0, 24, Me.Height))

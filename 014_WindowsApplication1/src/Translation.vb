@@ -94,6 +94,9 @@ Public Class Translation
 
         e.Graphics.DrawString("x", New Font(Font.FontFamily, 7), Brushes.Black, 432, 268)
         e.Graphics.DrawString("y", New Font(Font.FontFamily, 7), Brushes.Black, 222, 8)
+        ' From here on paint stays within the plot and its 1 px rim, so the labels in the margins
+        ' are kept.
+        e.Graphics.SetClip(New Rectangle(24, 24, 403, 403))
 
         Dim xTrans As Integer = Convert.ToInt32(nudXPosition.Value)
         Dim yTrans As Integer = Convert.ToInt32(nudYPosition.Value)
@@ -127,8 +130,8 @@ Public Class Translation
         e.Graphics.DrawLine(New Pen(Color.LimeGreen, 2), ic2X(Convert.ToInt32(nudXPosition.Value)) - 8, ir2Y(Convert.ToInt32(nudYPosition.Value)), ic2X(Convert.ToInt32(nudXPosition.Value)) + 8, ir2Y(Convert.ToInt32(nudYPosition.Value)))
         e.Graphics.DrawLine(New Pen(Color.LimeGreen, 2), ic2X(Convert.ToInt32(nudXPosition.Value)), ir2Y(Convert.ToInt32(nudYPosition.Value)) - 8, ic2X(Convert.ToInt32(nudXPosition.Value)), ir2Y(Convert.ToInt32(nudYPosition.Value)) + 8)
 
-        ' Painted after the shapes so that translated parts outside the plot are covered by the
-        ' margin.
+        ' Translated parts outside the plot are already cut off by the clip, which also keeps
+        ' these fills off the labels.
         e.Graphics.FillRectangle(New SolidBrush(SystemColors.Control), New Rectangle(0, 0, Me.Width, 24))
         e.Graphics.FillRectangle(New SolidBrush(SystemColors.Control), New Rectangle(0, 0, 24, Me.Height))
         e.Graphics.FillRectangle(New SolidBrush(SystemColors.Control), New Rectangle(0, 426, Me.Width, Me.Height - 426))

@@ -155,6 +155,8 @@ Public Class FormTests
     Public Sub TranslationMovesTheShapeAndAnImageOffTheGridKeepsItsEdges()
         Using form = Open(Function(f) f.TranslationToolStripMenuItem)
             Dim t = form.Translation1
+            Dim bmp = Pupil.Painted(t)                                 'the y axis name and the -6 label show
+            Assert.True({New Rectangle(222, 8, 10, 12), New Rectangle(205, 427, 20, 10)}.All(Function(box) Enumerable.Range(box.X, box.Width).Any(Function(i) Enumerable.Range(box.Y, box.Height).Any(Function(j) bmp.GetPixel(i, j).GetBrightness() < 0.5))))
             ClickPoint(t, 1, 1, 3, 1, 1, 3)
             For i = 1 To 3 : t.nudXPosition.DownButton() : Next
             t.nudYPosition.UpButton() : t.nudYPosition.UpButton()
