@@ -23,6 +23,7 @@ Public Class calculator
     Private Sub clearButton_Click(sender As Object, e As EventArgs) Handles clearButton.Click
         Num1 = Nothing
         Num2 = Nothing
+        Operation = Nothing
         displayLabel.Text = "0"
         isDecimal = False
         EraseNext = False
@@ -31,12 +32,13 @@ Public Class calculator
     Private Sub backspaceButton_Click(sender As Object, e As EventArgs) Handles backspaceButton.Click
         Dim CurrentText As String = displayLabel.Text
         ' Removing the point lets the decimal key add one again.
-        If CurrentText.Substring(CurrentText.Length - 1) = "." Then
+        If CurrentText.Substring(CurrentText.Length - 1) = Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator Then
             isDecimal = False
         End If
-        If CDec(CurrentText) <> 0 Then displayLabel.Text = CurrentText.Remove(CurrentText.Length - 1)
+        If CurrentText <> "0" Then displayLabel.Text = CurrentText.Remove(CurrentText.Length - 1)
         CurrentText = displayLabel.Text
-        If CurrentText.Length = 0 Then displayLabel.Text = "0"
+        ' A lone minus sign left from a negative number is no number, so it becomes 0 as well.
+        If CurrentText.Length = 0 OrElse CurrentText = "-" Then displayLabel.Text = "0"
     End Sub
 
     ''' <summary>
@@ -65,6 +67,12 @@ Public Class calculator
             Case "-"
                 displayLabel.Text = Decimal.Subtract(Num1, Num2).ToString()
             Case "/"
+                ' Dividing by zero has no result: the pupil is told and the calculator starts again.
+                If Num2 = 0 Then
+                    MsgBox("Cannot divide by zero")
+                    clearButton.PerformClick()
+                    Return
+                End If
                 displayLabel.Text = Decimal.Divide(Num1, Num2).ToString()
             Case "*"
                 displayLabel.Text = Decimal.Multiply(Num1, Num2).ToString()
@@ -80,9 +88,16 @@ Public Class calculator
 
 
     Private Sub decimalButton_Click(sender As Object, e As EventArgs) Handles decimalButton.Click
+        ' After an operator or equals the point starts a new number, as a digit would.
+        If EraseNext = True Then
+            displayLabel.Text = "0"
+            EraseNext = False
+            isDecimal = False
+        End If
         If isDecimal = False Then
             isDecimal = True
-            displayLabel.Text &= "."
+            ' The display is read with the current culture, so the point typed is that culture's.
+            displayLabel.Text &= Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator
         End If
     End Sub
 

@@ -72,13 +72,13 @@ Public Class part
     ''' <summary>
     ''' Tokens are found by splitting on single spaces at fixed positions, e.g. "10x + 2 / 5" gives
     ''' 10x, +, 2, /, 5. Val reads only leading digits, so Val of the whole string gives the x
-    ''' coefficient 10.
+    ''' coefficient 10. A bare x, as ToString writes a coefficient of 1, is read as 1.
     ''' </summary>
     Public Sub New(ByVal s As String, ByVal style As partStyle)
         Me.currentStyle = style
         Select Case style
             Case partStyle.general
-                Me.xMultiplier = Val(s)
+                Me.xMultiplier = IIf(s.StartsWith("x"), 1, Val(s))
                 Me.mathOp = s.Split(" ")(1)
                 Me.modifier = Val(s.Split(" ")(2))
                 Me.divisor = Val(s.Split(" ")(4))
@@ -86,16 +86,16 @@ Public Class part
                 Me.multiplier = Val(s)
                 ' For "3(10x + 2 / 5)", Val gives 3, the text after "(" gives 10, and Val("5)")
                 ' still gives the divisor 5.
-                Me.xMultiplier = Val(s.Split("(")(1))
+                Me.xMultiplier = IIf(s.Split("(")(1).StartsWith("x"), 1, Val(s.Split("(")(1)))
                 Me.mathOp = s.Split(" ")(1)
                 Me.modifier = Val(s.Split(" ")(2))
                 Me.divisor = Val(s.Split(" ")(4))
             Case partStyle.noDivisor
-                Me.xMultiplier = Val(s)
+                Me.xMultiplier = IIf(s.StartsWith("x"), 1, Val(s))
                 Me.mathOp = s.Split(" ")(1)
                 Me.modifier = Val(s.Split(" ")(2))
             Case partStyle.noDivisor Or partStyle.noModifier
-                Me.xMultiplier = Val(s)
+                Me.xMultiplier = IIf(s.StartsWith("x"), 1, Val(s))
             Case partStyle.noDivisor Or partStyle.noXMultiplier
                 Me.modifier = Val(s)
         End Select
@@ -103,19 +103,19 @@ Public Class part
     Public Overrides Function ToString() As String
         Select Case Me.currentStyle
             Case partStyle.general
-                ' Only coefficients above 1 are written in front of x.
-                Dim xEvalue As Boolean = Me.xMultiplier > 1
+                ' Every coefficient but 1 is written in front of x; a bare x is read back as 1.
+                Dim xEvalue As Boolean = Me.xMultiplier <> 1
                 Dim x = IIf(xEvalue = True, Me.xMultiplier.ToString() + "x " + Me.mathOp + " " + Me.modifier.ToString + " / " + Me.divisor.ToString, "x " + Me.mathOp + " " + Me.modifier.ToString + " / " + Me.divisor.ToString)
                 Return x
             Case partStyle.multiplied
-                Dim xEvalue As Boolean = Me.xMultiplier > 1
+                Dim xEvalue As Boolean = Me.xMultiplier <> 1
                 Dim x = IIf(xEvalue = True,
                             Me.multiplier.ToString + "(" + Me.xMultiplier.ToString + "x " + Me.mathOp + " " + Me.modifier.ToString + " / " + Me.divisor.ToString + ")",
                             Me.multiplier.ToString + "(x " + Me.mathOp + " " + Me.modifier.ToString + " / " + Me.divisor.ToString + ")")
 
                 Return x
             Case partStyle.noDivisor
-                Dim xEvalue As Boolean = Me.xMultiplier > 1
+                Dim xEvalue As Boolean = Me.xMultiplier <> 1
                 Dim s As String
                 ' Writes e.g. "6x + 3", the same layout the noDivisor constructor reads back.
                 Dim split() As String = {Me.xMultiplier.ToString + "x ", Me.mathOp, " ", Me.modifier.ToString}
@@ -126,7 +126,7 @@ Public Class part
 
                 Return x
             Case partStyle.noDivisor Or partStyle.noModifier
-                Return IIf(Me.xMultiplier > 1, Me.xMultiplier.ToString + "x", "x")
+                Return IIf(Me.xMultiplier <> 1, Me.xMultiplier.ToString + "x", "x")
             Case partStyle.noDivisor Or partStyle.noXMultiplier
                 Return Me.modifier.ToString
         End Select

@@ -103,18 +103,25 @@ Public Class solution
             nLine2_5.mathOperator.AddRange(nLine.mathOperator.ToArray)
             Me.steps.Add(nLine2_5)
             Dim nLine3_pre As line
-            ' Three parts are taken as two terms left of "=" and one right of it. Copies are
-            ' edited so that the step already recorded keeps its own values.
+            ' Three parts are two terms on one side of "=" and one on the other. Copies are edited so
+            ' that the step already recorded keeps its own values.
             If nLine2_5.parts.Count = 3 Then
                 Dim nLine2_6 As New line
                 For Each nPart As part In nLine2_5.parts
                     Dim oPart As New part(nPart.ToString, nPart.currentStyle)
                     nLine2_6.parts.Add(oPart)
                 Next
+                ' With one term left of "=" and two right of it, the left term is moved last so
+                ' that the two right-hand terms are merged below; it is put back in front after.
+                Dim oneLeft As Boolean = nLine2_5.mathOperator(0) = "="
+                If oneLeft Then
+                    nLine2_6.parts.Add(nLine2_6.parts(0))
+                    nLine2_6.parts.RemoveAt(0)
+                End If
                 Dim nPart0 As part
-                ' The first operator is the one between the two left-hand terms. The branches fold
-                ' the second term's sign into the first term's constant.
-                If nLine2_5.mathOperator(0) = "+" Then
+                ' The operator other than "=" is the one between the two terms merged. The
+                ' branches fold the second term's sign into the first term's constant.
+                If nLine2_5.mathOperator.Contains("+") Then
                     'add
                     nPart0 = nLine2_6.parts(0)
                     nPart0.xMultiplier = nPart0.xMultiplier + nLine2_6.parts(1).xMultiplier
@@ -158,6 +165,7 @@ Public Class solution
                 nLine2_6.mathOperator.Add("=")
                 ' Once merged, the second term is dropped, leaving one term on each side of "=".
                 nLine2_6.parts.RemoveAt(1)
+                If oneLeft Then nLine2_6.parts.Reverse()
                 Me.steps.Add(nLine2_6)
                 nLine3_pre = nLine2_6
             Else

@@ -69,6 +69,18 @@ Public Class FormTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub NewShowsANegativeMergedCoefficientWithItsSign()
+        Using form = Open()
+            ' a = 10 and x = 2 split as 13 - 3 = 10: ((2x + 22) / 2) - ((10x + 4) / 8) = ((2x + 16) / 2).
+            GetType(equationViewer).GetField("randomNumber", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(form.EquationViewer1, New Scripted(10, 2, 1, 3, 1, 0, 2, 22, 0, 0, 10, 4, 0, 0, 2, 16, 0))
+            Pupil.Click(form.Button1)
+            Dim s = CType(GetType(equationViewer).GetField("s", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(form.EquationViewer1), solution)
+            Assert.Equal({"2x + 22 / 2 - 10x + 4 / 8 = 2x + 16 / 2", "4(2x + 22 / 2) - 10x + 4 / 8 = 4(2x + 16 / 2)",
+                          "8x + 88 - 10x + 4 = 8x + 64", "-2x + 84 = 8x + 64", "84 = 10x + 64", "20 = 10x"}, s.steps.Select(Function(l) l.ToString()))
+        End Using
+    End Sub
+
     Private Function Press(calc As calculator, keys As String) As String
         For Each key In keys
             Dim button = If(key = "<"c, calc.backspaceButton, calc.Controls.OfType(Of Button)().Single(Function(b) b.Text = key.ToString()))
@@ -92,6 +104,15 @@ Public Class FormTests
             Assert.Equal("12", Press(calc, "C123<"))
             Assert.Equal("0", Press(calc, "<<"))
             Assert.Equal("1.2", Press(calc, "1.5<<.2"))
+            ' Backspace over the point of "0.", and over the last digit of a negative number.
+            Assert.Equal("0.5", Press(calc, "C0.<.5"))
+            Assert.Equal("0", Press(calc, "C3-5=<"))
+            ' Clear drops the pending operation; a point after an operator starts a new number.
+            Assert.Equal("7", Press(calc, "C5*C3+4="))
+            Assert.Equal("2.5", Press(calc, "C2+.5="))
+            ' Dividing by zero is refused with a message and clears.
+            Assert.Equal({"Cannot divide by zero"}, Pupil.Dialogs(Sub() Press(calc, "C5/0=")))
+            Assert.Equal("0", calc.displayLabel.Text)
         End Using
     End Sub
 
@@ -111,6 +132,11 @@ Public Class FormTests
         Assert.Equal(2.0, s.parseEquationString("2x + 6 / 4 = 3x - 1 / 2"))
         Assert.Equal({"2x + 6 / 4 = 3x - 1 / 2", "2x + 6 / 4 = 2(3x - 1 / 2)", "2x + 6 = 6x - 2", "6 = 4x - 2", "8 = 4x"},
                      s.steps.Select(Function(l) l.ToString()))
+        ' A coefficient of 1, written as a bare x, is read back as 1.
+        Assert.Equal(3.0, s.parseEquationString("1x + 4 / 3 = 2x + 1 / 3"))
+        ' One term left of "=" and two right of it: the two right-hand terms are merged.
+        Assert.Equal(2.0, s.parseEquationString("5x + 2 / 4 = 4x + 2 / 2 - 3x + 6 / 6"))
+        Assert.Equal("15x + 6 = 18x + 0", s.steps(3).ToString())
     End Sub
 
 End Class
