@@ -119,8 +119,12 @@ Public Class equationViewer
             g.DrawString("x = " & Me.x.ToString, _
                     New Font(Me.Parent.Font, FontStyle.Bold), Brushes.Black, 10, (endStep + 1) * 50 + 15)
         End If
+        g.Dispose()
         'sets the image shown in the equation viewer PictureBox to the updated image
+        Dim oldImage As Image = Me.Image
         Me.Image = img
+        ' The replaced bitmap was only ever shown here.
+        If oldImage IsNot Nothing Then oldImage.Dispose()
         'if steps was reset to 1 we're at the end and the step button should be disabled
         Return CBool(steps - 1)
     End Function
