@@ -173,7 +173,10 @@ Public Class Form1
     Private Sub Button2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button2.Click
         With Me.s
             Me.Label1.Text = .steps(.stepIndex - 1)
+            Dim oldImage As Image = Me.PictureBox1.Image
             Me.PictureBox1.Image = .drawStep
+            ' The replaced picture is the previous combined step image, shown nowhere else.
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         End With
 
         ' Scrolls so the newest step drawing stays in view.

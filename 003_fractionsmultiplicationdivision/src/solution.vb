@@ -424,6 +424,7 @@ Public Class solution
             End If
 
         End If
+        mathGraph.Dispose()
 
         ' Height grows with each step, one 80-pixel band per step image.
         stepImages(0) = New Bitmap(300, (stepImages.Count - 1) * 80)
@@ -432,6 +433,7 @@ Public Class solution
             ' Step image i is placed at y = (i - 1) * 80, below the one before it.
             sbgr.DrawImage(stepImages(stepImageI), New Point(0, (stepImageI - 1) * 80))
         Next
+        sbgr.Dispose()
         Return stepImages(0)
     End Function
     ''' <summary>
