@@ -79,11 +79,18 @@ Public Class Form1
             Dim rect As Rectangle = cellRect(cells(index).column, cells(index).row)
             ' Cells added by setText have an empty fill colour and get no circle. Inflate(-6, 0)
             ' narrows the 25 x 13 rectangle to a 13 x 13 circle.
-            If cells(index).fillColor <> Nothing Then rect.Inflate(-6, 0) : e.Graphics.FillEllipse(New SolidBrush(cells(index).fillColor), rect)
+            If cells(index).fillColor <> Nothing Then
+                rect.Inflate(-6, 0)
+                Using fillBrush As New SolidBrush(cells(index).fillColor)
+                    e.Graphics.FillEllipse(fillBrush, rect)
+                End Using
+            End If
             If cells(index).text <> "" Then
                 Dim font As Font = PictureBox1.Font
                 Dim width As Single = e.Graphics.MeasureString(cells(index).text, font).Width
-                e.Graphics.DrawString(cells(index).text, font, New SolidBrush(If(cells(index).textColor = Nothing, Color.Black, cells(index).textColor)), rect.Left + ((rect.Width - width) / 2) - 1, rect.Top)
+                Using textBrush As New SolidBrush(If(cells(index).textColor = Nothing, Color.Black, cells(index).textColor))
+                    e.Graphics.DrawString(cells(index).text, font, textBrush, rect.Left + ((rect.Width - width) / 2) - 1, rect.Top)
+                End Using
             End If
         Next
     End Sub
@@ -127,11 +134,12 @@ Public Class Form1
     End Function
     Private Function PointIsInPolygon(ByVal polygon() As Point, ByVal target_point As Point) As Boolean
         ' Make a GraphicsPath.
-        Dim graphics_path As New System.Drawing.Drawing2D.GraphicsPath
-        graphics_path.AddPolygon(polygon)
+        Using graphics_path As New System.Drawing.Drawing2D.GraphicsPath
+            graphics_path.AddPolygon(polygon)
 
-        ' Return the result.
-        Return graphics_path.IsVisible(target_point)
+            ' Return the result.
+            Return graphics_path.IsVisible(target_point)
+        End Using
     End Function
     Private Sub fillCell(ByVal fillColor As Color, ByVal columnIndex As Integer, ByVal rowIndex As Integer)
         ' Entries are never merged, and cells are painted in list order. A later entry at the same
