@@ -91,7 +91,9 @@ namespace WindowsApplication1 {
             ControlPaint.DrawBorder3D(g, new Rectangle(0, 4, this.Width, this.Height), Border3DStyle.Etched, Border3DSide.Top);
             // The same parity picks the toggle glyph, so the symbol always matches the folded or
             // unfolded state.
-            e.Graphics.DrawString(btnText[btnIndex % 2], new Font("WingDings", 10, FontStyle.Regular), Brushes.Black, 24, -2);
+            using (Font glyphFont = new Font("WingDings", 10, FontStyle.Regular)) {
+                e.Graphics.DrawString(btnText[btnIndex % 2], glyphFont, Brushes.Black, 24, -2);
+            }
             e.Graphics.DrawEllipse(Pens.Black, btn);
             for (int col = 0, loopTo = this.Width; col <= loopTo; col += 25) {
                 e.Graphics.DrawLine(Pens.LightGray, col, 0, col, this.Height);
