@@ -274,12 +274,12 @@ Public Class Reflection
 
         '-------------------------------------------------------------------BACKGROUND-----------------------------------------------------------
 
-        e.Graphics.FillRectangle(New SolidBrush(SystemColors.Control), New Rectangle(0, 0, Width, 24))                'Blocks the top grid from start of Panel.
+        e.Graphics.FillRectangle(New SolidBrush(SystemColors.Control), New Rectangle(0, 0, Width, 24))                'Top margin of the Panel.
         ' Overlay segments and mirror line ends that run past the 25 to 425 frame are already cut
         ' off by the clip, which also keeps these strips off the labels.
-        e.Graphics.FillRectangle(New SolidBrush(SystemColors.Control), New Rectangle(0, 0, 24, Height))               'Blocks the left grid from start of Panel.
-        e.Graphics.FillRectangle(New SolidBrush(SystemColors.Control), New Rectangle(0, 426, Width, Height - 426))    'Blocks the bottom grid from end of Panel.
-        e.Graphics.FillRectangle(New SolidBrush(SystemColors.Control), New Rectangle(Width - 24, 0, 24, Height))     'Blocks the right grid from end of Panel.
+        e.Graphics.FillRectangle(New SolidBrush(SystemColors.Control), New Rectangle(0, 0, 24, Height))               'Left margin of the Panel.
+        e.Graphics.FillRectangle(New SolidBrush(SystemColors.Control), New Rectangle(0, 426, Width, Height - 426))    'Bottom margin of the Panel.
+        e.Graphics.FillRectangle(New SolidBrush(SystemColors.Control), New Rectangle(Width - 24, 0, 24, Height))     'Right margin of the Panel.
 
         MyBase.OnPaint(e)
     End Sub
