@@ -58,7 +58,7 @@ Public Class diagrams
             For i As Integer = 0 To lblPoints.GetUpperBound(0)
                 Using lblFont As New Font(My.Application.OpenForms(0).Font.FontFamily, 24, FontStyle.Regular, GraphicsUnit.Pixel)
                     sz1 = g.MeasureString("P" & (i + 1).ToString(), lblFont, New SizeF(592, 450), StringFormat.GenericTypographic)
-                    g.DrawString("P" & (i + 1).ToString(), lblFont, Brushes.MidnightBlue, CSng(lblPoints(i).X - sz1.Width / 2), CSng(lblPoints(i).Y - sz1.Height / 2))
+                    g.DrawString("P" & (i + 1).ToString(), lblFont, Brushes.MidnightBlue, lblPoints(i).X - sz1.Width / 2, lblPoints(i).Y - sz1.Height / 2)
                 End Using
                 If T > lblPoints(i).Y - sz1.Height / 2 Then T = CInt(lblPoints(i).Y - sz1.Height / 2)
                 If R < lblPoints(i).X + sz1.Width Then R = CInt(lblPoints(i).X + sz1.Width)
