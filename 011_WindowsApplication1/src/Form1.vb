@@ -31,15 +31,15 @@ Public Class Form1
         ' Button behaviour
         If Button1.Text = "Test" Then
             ' Test if input is numeric
-            Dim temp As Decimal
+            Dim guess As Decimal
             ' A zero guess is rejected because each step divides by the guess.
-            If Decimal.TryParse(TextBox1.Text, temp) AndAlso temp <> 0 Then
+            If Decimal.TryParse(TextBox1.Text, guess) AndAlso guess <> 0 Then
 
-                ListView1.Items.Add(New ListViewItem(New String() {"Initial Guess", temp.ToString}))
+                ListView1.Items.Add(New ListViewItem(New String() {"Initial Guess", guess.ToString}))
 
-                If Math.Sqrt(target) = temp Then
+                If Math.Sqrt(target) = guess Then
                     Dim item As New ListViewItem("Correct Answer!")
-                    item.SubItems.Add(temp.ToString)
+                    item.SubItems.Add(guess.ToString)
                     item.UseItemStyleForSubItems = False
                     item.SubItems.Item(1).ForeColor = Color.Red
                     ListView1.Items.Add(item)
@@ -48,14 +48,14 @@ Public Class Form1
 
                 Dim previous As Decimal
                 Do
-                    previous = temp
+                    previous = guess
                     ' Dividing the Integer target by a Decimal guess keeps the step in Decimal.
                     ' The loop stops once a step no longer changes the value.
-                    temp = (target / temp + temp) / 2
+                    guess = (target / guess + guess) / 2
 
-                    If temp <> previous Then
-                        Dim item As New ListViewItem(String.Format("(({0} / Guess) + Guess) / 2", target, temp))
-                        item.SubItems.Add(temp.ToString)
+                    If guess <> previous Then
+                        Dim item As New ListViewItem(String.Format("(({0} / Guess) + Guess) / 2", target, guess))
+                        item.SubItems.Add(guess.ToString)
                         ListView1.Items.Add(item)
                     Else
                         ' The repeated value is never added, so the last row already holds the
