@@ -1,5 +1,5 @@
 Public Class PointRotation
-    Public Shared Function fixArray(pts As Point()) As Point()
+    Public Shared Function rotateRight(pts As Point()) As Point()
         ' Declared by upper bound, so arr matches pts' length.
         Dim arr(pts.GetUpperBound(0)) As Point
         ' Example: {A,B,C} becomes {C,A,B}.

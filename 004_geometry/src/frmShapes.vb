@@ -41,7 +41,7 @@ Public Class frmShapes
         txtArea.Text = formula
         ' Row i holds the side P(i) to P(i+1) in cm and the angle at P(i) between its neighbours.
         Dim args(9, 1) As Decimal
-        Dim prev As Point() = PointRotation.fixArray(pts.ToArray)
+        Dim prev As Point() = PointRotation.rotateRight(pts.ToArray)
         Dim total As Integer = 0
         For i As Integer = 0 To pts.Count - 1
             Dim nxt As Point = pts((i + 1) Mod pts.Count)
