@@ -162,8 +162,7 @@ namespace WindowsApplication1 {
         /// original value, since the factoring loop below divides x down.
         /// </summary>
         private int getDivisorCount(int x) {
-            var RangeVal = Enumerable.Range(1, x);
-            var div = new List<int>(RangeVal.Where(n => (x % n) == 0).ToArray());
+            var divisors = new List<int>(Enumerable.Range(1, x).Where(n => (x % n) == 0).ToArray());
             var divs = new Dictionary<int, int>();
             int testdiv = 2;
             // Trial division: each factor found divides x, and testdiv only advances when it stops
@@ -194,9 +193,9 @@ namespace WindowsApplication1 {
                     break;
                 }
             }
-            div.Sort();
+            divisors.Sort();
             Details1.ListBox1.Items.Clear();
-            Details1.ListBox1.Items.AddRange(Array.ConvertAll(div.ToArray(), n => n.ToString()));
+            Details1.ListBox1.Items.AddRange(Array.ConvertAll(divisors.ToArray(), n => n.ToString()));
             // The divisor count is the product of (exponent + 1) over the prime factors. For 12,
             // (2+1)*(1+1) = 6.
             int dCount = 1;
