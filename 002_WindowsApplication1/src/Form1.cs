@@ -163,18 +163,18 @@ namespace WindowsApplication1 {
         /// </summary>
         private int getDivisorCount(int x) {
             var divisors = new List<int>(Enumerable.Range(1, x).Where(n => (x % n) == 0).ToArray());
-            var divs = new Dictionary<int, int>();
+            var primeFactors = new Dictionary<int, int>();
             int testdiv = 2;
             // Trial division: each factor found divides x, and testdiv only advances when it stops
             // dividing. For 12, the factors are 2, 2, then testdiv reaches the remaining 3, giving
-            // {2:2, 3:1}. For 1, testdiv 2 already exceeds x, so divs stays empty and the count is
-            // 1.
+            // {2:2, 3:1}. For 1, testdiv 2 already exceeds x, so primeFactors stays empty and the
+            // count is 1.
             while (true) {
                 if ((x % testdiv) == 0) {
-                    if (divs.ContainsKey(testdiv)) {
-                        divs[testdiv]++;
+                    if (primeFactors.ContainsKey(testdiv)) {
+                        primeFactors[testdiv]++;
                     } else {
-                        divs.Add(testdiv, 1);
+                        primeFactors.Add(testdiv, 1);
                     }
                     x /= testdiv;
                 } else {
@@ -183,10 +183,10 @@ namespace WindowsApplication1 {
                 // When testdiv meets what is left of x, that remainder is itself a prime factor
                 // and ends the loop. Finding it here saves stepping testdiv past it.
                 if (testdiv == x) {
-                    if (!divs.ContainsKey(testdiv)) {
-                        divs.Add(testdiv, 1);
+                    if (!primeFactors.ContainsKey(testdiv)) {
+                        primeFactors.Add(testdiv, 1);
                     } else {
-                        divs[testdiv]++;
+                        primeFactors[testdiv]++;
                     }
                     break;
                 } else if (testdiv > x) {
@@ -199,8 +199,8 @@ namespace WindowsApplication1 {
             // The divisor count is the product of (exponent + 1) over the prime factors. For 12,
             // (2+1)*(1+1) = 6.
             int dCount = 1;
-            foreach (var VarCol in divs) {
-                dCount *= VarCol.Value + 1;
+            foreach (var factor in primeFactors) {
+                dCount *= factor.Value + 1;
             }
             return dCount;
         }
