@@ -30,36 +30,35 @@ Public Class Form1
                     Label1.Text = String.Format("Column = {0}, Row = {1}{2}Row sum = {3} (2^{4})", cell.X, cell.Y, Environment.NewLine, rowSum, power)
                 Else
                     If cell.X < 6 Then
-                        Dim row = 6
-                        Dim column = 3
-                        ' Here row is matched against column and column against row. The walk
-                        ' starts on the left 1 at column 6, row 3. Each step goes one row down,
+                        Dim column = 6
+                        Dim row = 3
+                        ' The walk starts on the left 1 at column 6, row 3. Each step goes one row down,
                         ' and every second step also goes one column right, which moves down-right
                         ' on the offset grid. It stops at the first missing cell.
-                        Dim cellFound As cell = Array.Find(cells.ToArray, Function(c) c.column = row And c.row = column)
+                        Dim cellFound As cell = Array.Find(cells.ToArray, Function(c) c.column = column And c.row = row)
                         Do While cellFound IsNot Nothing
                             ' Colours are changed in place, so the Invalidate call above repaints
                             ' them once this handler returns.
-                            cellFound.textColor = Color.Red : column = column + 1
-                            cellFound = Array.Find(cells.ToArray, Function(c) c.column = row And c.row = column)
+                            cellFound.textColor = Color.Red : row = row + 1
+                            cellFound = Array.Find(cells.ToArray, Function(c) c.column = column And c.row = row)
                             If cellFound Is Nothing Then Exit Do
-                            cellFound.textColor = Color.Red : row = row + 1 : column = column + 1
-                            cellFound = Array.Find(cells.ToArray, Function(c) c.column = row And c.row = column)
+                            cellFound.textColor = Color.Red : column = column + 1 : row = row + 1
+                            cellFound = Array.Find(cells.ToArray, Function(c) c.column = column And c.row = row)
                         Loop
                     ElseIf cell.X > 6 Then
-                        Dim row = 7
-                        Dim column = 3
+                        Dim column = 7
+                        Dim row = 3
                         ' The walk starts on the right 1 at column 7, row 3, and the column drops
                         ' by one every second row, so it moves down-left.
-                        Dim cellFound As cell = Array.Find(cells.ToArray, Function(c) c.column = row And c.row = column)
-                        row = row - 1
+                        Dim cellFound As cell = Array.Find(cells.ToArray, Function(c) c.column = column And c.row = row)
+                        column = column - 1
                         Do While cellFound IsNot Nothing
-                            cellFound.textColor = Color.Red : column = column + 1
-                            cellFound = Array.Find(cells.ToArray, Function(c) c.column = row And c.row = column)
+                            cellFound.textColor = Color.Red : row = row + 1
+                            cellFound = Array.Find(cells.ToArray, Function(c) c.column = column And c.row = row)
                             If cellFound Is Nothing Then Exit Do
-                            cellFound.textColor = Color.Red : column = column + 1
-                            cellFound = Array.Find(cells.ToArray, Function(c) c.column = row And c.row = column)
-                            row = row - 1
+                            cellFound.textColor = Color.Red : row = row + 1
+                            cellFound = Array.Find(cells.ToArray, Function(c) c.column = column And c.row = row)
+                            column = column - 1
                         Loop
                     End If
                 End If
