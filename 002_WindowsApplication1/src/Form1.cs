@@ -218,10 +218,10 @@ namespace WindowsApplication1 {
         private void Form1_Paint(object sender, PaintEventArgs e) {
             // Grid lines every 25 pixels across the whole window. The panel draws its own lines on
             // the same spacing.
-            for (int col = 0, loopTo = this.Width; col <= loopTo; col += 25) {
+            for (int col = 0; col <= this.Width; col += 25) {
                 e.Graphics.DrawLine(Pens.LightGray, col, 0, col, this.Height);
             }
-            for (int row = 0, loopTo1 = this.Height; row <= loopTo1; row += 25) {
+            for (int row = 0; row <= this.Height; row += 25) {
                 e.Graphics.DrawLine(Pens.LightGray, 0, row, this.Width, row);
             }
         }

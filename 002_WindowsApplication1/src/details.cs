@@ -87,20 +87,19 @@ namespace WindowsApplication1 {
             }
         }
         private void details_Paint(object sender, PaintEventArgs e) {
-            Graphics g = e.Graphics;
-            ControlPaint.DrawBorder3D(g, new Rectangle(0, 4, this.Width, this.Height), Border3DStyle.Etched, Border3DSide.Top);
+            ControlPaint.DrawBorder3D(e.Graphics, new Rectangle(0, 4, this.Width, this.Height), Border3DStyle.Etched, Border3DSide.Top);
             // The same parity picks the toggle glyph, so the symbol always matches the folded or
             // unfolded state.
             using (Font glyphFont = new Font("WingDings", 10, FontStyle.Regular)) {
                 e.Graphics.DrawString(btnText[btnIndex % 2], glyphFont, Brushes.Black, 24, -2);
             }
             e.Graphics.DrawEllipse(Pens.Black, btn);
-            for (int col = 0, loopTo = this.Width; col <= loopTo; col += 25) {
+            for (int col = 0; col <= this.Width; col += 25) {
                 e.Graphics.DrawLine(Pens.LightGray, col, 0, col, this.Height);
             }
             // The first row is offset by Top modulo 25. The panel's lines then continue the parent
             // form's 25-pixel grid instead of restarting at the panel's own top edge.
-            for (int row = 25 - (this.Top % 25), loopTo1 = this.Height; row <= loopTo1; row += 25) {
+            for (int row = 25 - (this.Top % 25); row <= this.Height; row += 25) {
                 e.Graphics.DrawLine(Pens.LightGray, 0, row, this.Width, row);
             }
         }
