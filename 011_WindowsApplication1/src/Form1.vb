@@ -5,8 +5,7 @@ Public Class Form1
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Next(10, 50) yields 10 to 49 and the next prime is strictly greater, so the target is 11
         ' to 53.
-        Dim x As Integer = r.Next(10, 50)
-        target = getNextPrime(x)
+        target = getNextPrime(r.Next(10, 50))
         Label2.Text = target.ToString
         ListView1.HideSelection = False
 
@@ -71,8 +70,7 @@ Public Class Form1
             Button1.Text = "Test"
             ListView1.Items.Clear()
             TextBox1.Clear()
-            Dim x As Integer = r.Next(10, 50)
-            target = getNextPrime(x)
+            target = getNextPrime(r.Next(10, 50))
             Label2.Text = target.ToString
         End If
     End Sub
