@@ -303,42 +303,41 @@ Public Class solution
 
         ElseIf ExpressionRegexes(1).IsMatch(theText) Then
             Dim theParts As Match = ExpressionRegexes(1).Match(theText)
-            Dim wholeNumber1 As Integer
-            Dim wholeNumber2 As Integer
-            Dim wholeNumber3 As Integer
-            Dim wholeNumber4 As Integer
             Dim numerator1 As Integer
+            Dim oldDenominator1 As Integer
             Dim numerator2 As Integer
+            Dim oldDenominator2 As Integer
+            Dim oldNumerator1 As Integer
+            Dim oldNumerator2 As Integer
             Dim denominator1 As Integer
             Dim denominator2 As Integer
             Dim operator0 As String
-            Integer.TryParse(theParts.Groups(1).Value, wholeNumber1)
-            Integer.TryParse(theParts.Groups(3).Value, numerator1)
+            Integer.TryParse(theParts.Groups(1).Value, numerator1)
+            Integer.TryParse(theParts.Groups(3).Value, oldNumerator1)
             Integer.TryParse(theParts.Groups(4).Value, denominator1)
-            Integer.TryParse(theParts.Groups(6).Value, wholeNumber2)
+            Integer.TryParse(theParts.Groups(6).Value, oldDenominator1)
             ' Trimmed, unlike the first pattern, so in this form the operator is drawn without
             ' surrounding spaces.
             operator0 = theParts.Groups(7).Value.Trim
-            Integer.TryParse(theParts.Groups(8).Value, wholeNumber3)
-            Integer.TryParse(theParts.Groups(10).Value, numerator2)
+            Integer.TryParse(theParts.Groups(8).Value, numerator2)
+            Integer.TryParse(theParts.Groups(10).Value, oldNumerator2)
             Integer.TryParse(theParts.Groups(11).Value, denominator2)
-            Integer.TryParse(theParts.Groups(13).Value, wholeNumber4)
+            Integer.TryParse(theParts.Groups(13).Value, oldDenominator2)
 
             Dim textWidths(1, 3) As Integer
-            textWidths(0, 0) = mathGraph.MeasureString(wholeNumber1.ToString, smallFont).Width
-            textWidths(0, 1) = mathGraph.MeasureString(numerator1.ToString, smallFont).Width
+            textWidths(0, 0) = mathGraph.MeasureString(numerator1.ToString, smallFont).Width
+            textWidths(0, 1) = mathGraph.MeasureString(oldNumerator1.ToString, smallFont).Width
             textWidths(0, 2) = mathGraph.MeasureString(denominator1.ToString, smallFont).Width
-            textWidths(0, 3) = mathGraph.MeasureString(wholeNumber2.ToString, smallFont).Width
-            textWidths(1, 0) = mathGraph.MeasureString(wholeNumber3.ToString, smallFont).Width
-            textWidths(1, 1) = mathGraph.MeasureString(numerator2.ToString, smallFont).Width
+            textWidths(0, 3) = mathGraph.MeasureString(oldDenominator1.ToString, smallFont).Width
+            textWidths(1, 0) = mathGraph.MeasureString(numerator2.ToString, smallFont).Width
+            textWidths(1, 1) = mathGraph.MeasureString(oldNumerator2.ToString, smallFont).Width
             textWidths(1, 2) = mathGraph.MeasureString(denominator2.ToString, smallFont).Width
-            textWidths(1, 3) = mathGraph.MeasureString(wholeNumber4.ToString, smallFont).Width
+            textWidths(1, 3) = mathGraph.MeasureString(oldDenominator2.ToString, smallFont).Width
 
-            ' In this pattern the names don't match the groups. wholeNumber1 and denominator1 are
-            ' the current values. numerator1 and wholeNumber2 are the old bracketed values, which
+            ' The old values are the bracketed ones, which
             ' parse as 0 when absent. The old values are drawn and struck through, and the new
             ' ones are written above or below.
-            If numerator1 > 0 And wholeNumber2 > 0 Then
+            If oldNumerator1 > 0 And oldDenominator1 > 0 Then
                 Dim lastWidths = {textWidths(0, 1), textWidths(0, 3)}
                 ' Half the width difference, the same centring that drawFraction1 uses, so the
                 ' strike line sits over the narrower number.
@@ -347,54 +346,54 @@ Public Class solution
                 ' Keeps the left edge, because drawFraction1 moves startX past the fraction
                 ' through ByRef.
                 totalLength = startX
-                drawFraction1(mathGraph, lastWidths, {numerator1, wholeNumber2}, inputHeights, startX, startHeight)
-                strikeOut(mathGraph, lastWidths, {wholeNumber1, denominator1}, inputHeights, totalLength, startHeight, offset, "both")
-            ElseIf numerator1 > 0 And wholeNumber2 = 0 Then
+                drawFraction1(mathGraph, lastWidths, {oldNumerator1, oldDenominator1}, inputHeights, startX, startHeight)
+                strikeOut(mathGraph, lastWidths, {numerator1, denominator1}, inputHeights, totalLength, startHeight, offset, "both")
+            ElseIf oldNumerator1 > 0 And oldDenominator1 = 0 Then
                 Dim lastWidths = {textWidths(0, 1), textWidths(0, 2)}
                 Dim offset As Integer = Math.Abs((lastWidths(0) - lastWidths(1)) \ 2)
                 Dim totalLength As Integer
                 totalLength = startX
-                drawFraction1(mathGraph, lastWidths, {numerator1, denominator1}, inputHeights, startX, startHeight)
-                strikeOut(mathGraph, lastWidths, {wholeNumber1, denominator1}, inputHeights, totalLength, startHeight, offset, "top")
-            ElseIf numerator1 = 0 And wholeNumber2 > 0 Then
+                drawFraction1(mathGraph, lastWidths, {oldNumerator1, denominator1}, inputHeights, startX, startHeight)
+                strikeOut(mathGraph, lastWidths, {numerator1, denominator1}, inputHeights, totalLength, startHeight, offset, "top")
+            ElseIf oldNumerator1 = 0 And oldDenominator1 > 0 Then
                 Dim lastWidths = {textWidths(0, 0), textWidths(0, 3)}
                 Dim offset As Integer = Math.Abs((lastWidths(0) - lastWidths(1)) \ 2)
                 Dim totalLength As Integer
                 totalLength = startX
-                drawFraction1(mathGraph, lastWidths, {wholeNumber1, wholeNumber2}, inputHeights, startX, startHeight)
-                strikeOut(mathGraph, lastWidths, {wholeNumber1, denominator1}, inputHeights, totalLength, startHeight, offset, "bottom")
-            ElseIf numerator1 = 0 And wholeNumber2 = 0 Then
+                drawFraction1(mathGraph, lastWidths, {numerator1, oldDenominator1}, inputHeights, startX, startHeight)
+                strikeOut(mathGraph, lastWidths, {numerator1, denominator1}, inputHeights, totalLength, startHeight, offset, "bottom")
+            ElseIf oldNumerator1 = 0 And oldDenominator1 = 0 Then
                 Dim lastWidths = {textWidths(0, 0), textWidths(0, 2)}
-                drawFraction1(mathGraph, lastWidths, {wholeNumber1, denominator1}, inputHeights, startX, startHeight)
+                drawFraction1(mathGraph, lastWidths, {numerator1, denominator1}, inputHeights, startX, startHeight)
             End If
 
             mathGraph.DrawString(operator0, largeFont, Brushes.Black, startX, startHeight)
             startX += CInt(mathGraph.MeasureString(operator0, largeFont).Width)
 
-            If numerator2 > 0 And wholeNumber4 > 0 Then
+            If oldNumerator2 > 0 And oldDenominator2 > 0 Then
                 Dim lastWidths = {textWidths(1, 1), textWidths(1, 3)}
                 Dim offset As Integer = Math.Abs((lastWidths(0) - lastWidths(1)) \ 2)
                 Dim totalLength As Integer
                 totalLength = startX
-                drawFraction1(mathGraph, lastWidths, {numerator2, wholeNumber4}, inputHeights, startX, startHeight)
-                strikeOut(mathGraph, lastWidths, {wholeNumber3, denominator2}, inputHeights, totalLength, startHeight, offset, "both")
-            ElseIf numerator2 > 0 And wholeNumber4 = 0 Then
+                drawFraction1(mathGraph, lastWidths, {oldNumerator2, oldDenominator2}, inputHeights, startX, startHeight)
+                strikeOut(mathGraph, lastWidths, {numerator2, denominator2}, inputHeights, totalLength, startHeight, offset, "both")
+            ElseIf oldNumerator2 > 0 And oldDenominator2 = 0 Then
                 Dim lastWidths = {textWidths(1, 1), textWidths(1, 2)}
                 Dim offset As Integer = Math.Abs((lastWidths(0) - lastWidths(1)) \ 2)
                 Dim totalLength As Integer
                 totalLength = startX
-                drawFraction1(mathGraph, lastWidths, {numerator2, denominator2}, inputHeights, startX, startHeight)
-                strikeOut(mathGraph, lastWidths, {wholeNumber3, denominator2}, inputHeights, totalLength, startHeight, offset, "top")
-            ElseIf numerator2 = 0 And wholeNumber4 > 0 Then
+                drawFraction1(mathGraph, lastWidths, {oldNumerator2, denominator2}, inputHeights, startX, startHeight)
+                strikeOut(mathGraph, lastWidths, {numerator2, denominator2}, inputHeights, totalLength, startHeight, offset, "top")
+            ElseIf oldNumerator2 = 0 And oldDenominator2 > 0 Then
                 Dim lastWidths = {textWidths(1, 0), textWidths(1, 3)}
                 Dim offset As Integer = Math.Abs((lastWidths(0) - lastWidths(1)) \ 2)
                 Dim totalLength As Integer
                 totalLength = startX
-                drawFraction1(mathGraph, lastWidths, {wholeNumber3, wholeNumber4}, inputHeights, startX, startHeight)
-                strikeOut(mathGraph, lastWidths, {wholeNumber3, denominator2}, inputHeights, totalLength, startHeight, offset, "bottom")
-            ElseIf numerator2 = 0 And wholeNumber4 = 0 Then
+                drawFraction1(mathGraph, lastWidths, {numerator2, oldDenominator2}, inputHeights, startX, startHeight)
+                strikeOut(mathGraph, lastWidths, {numerator2, denominator2}, inputHeights, totalLength, startHeight, offset, "bottom")
+            ElseIf oldNumerator2 = 0 And oldDenominator2 = 0 Then
                 Dim lastWidths = {textWidths(1, 0), textWidths(1, 2)}
-                drawFraction1(mathGraph, lastWidths, {wholeNumber3, denominator2}, inputHeights, startX, startHeight)
+                drawFraction1(mathGraph, lastWidths, {numerator2, denominator2}, inputHeights, startX, startHeight)
             End If
 
 
