@@ -121,8 +121,8 @@ Public Class Form1
         For y = -1 To 20
             ' Odd rows sit 13 px left, and each row is 18 px below the last, matching the grid
             ' drawn in PictureBox1_Paint.
-            Dim yOffset As Integer = If(y Mod 2 = 0, 0, -13)
-            Dim hexagons = New List(Of Point())(Enumerable.Range(0, 20).Select(Function(x) Array.ConvertAll(hexagon, Function(c) New Point(c.X + yOffset + (x * 25), c.Y + (y * 18)))))
+            Dim xOffset As Integer = If(y Mod 2 = 0, 0, -13)
+            Dim hexagons = New List(Of Point())(Enumerable.Range(0, 20).Select(Function(x) Array.ConvertAll(hexagon, Function(c) New Point(c.X + xOffset + (x * 25), c.Y + (y * 18)))))
             xPosition = Array.FindIndex(hexagons.ToArray, Function(poly) PointIsInPolygon(poly, p))
             If xPosition <> -1 Then
                 Exit For
@@ -214,14 +214,14 @@ Public Class Form1
                 ' Rows 0 and 1 are seeded here, which matches the minimum size of 3. The maximum
                 ' of 10 keeps the largest row sum at 2^9 = 512.
                 For x = 3 To CInt(NumericUpDown1.Value)
-                    Dim array As New List(Of Integer)(New Integer() {1})
+                    Dim nextRow As New List(Of Integer)(New Integer() {1})
                     For index = 0 To pascal.Last.GetUpperBound(0)
                         If index < pascal.Last.GetUpperBound(0) Then
-                            array.Add(pascal.Last.ToArray(index) + pascal.Last.ToArray(index + 1))
+                            nextRow.Add(pascal.Last.ToArray(index) + pascal.Last.ToArray(index + 1))
                         End If
                     Next
-                    array.Add(1)
-                    pascal.Add(array.ToArray)
+                    nextRow.Add(1)
+                    pascal.Add(nextRow.ToArray)
                 Next
                 Dim column = 6
                 setText(pascal(0)(0).ToString, column, 2)
