@@ -164,9 +164,9 @@ Public Class Form1
                         Dim rct = New Rectangle(x, 25, 75, 30)
                         graphics1.FillEllipse(Brushes.White, rct)
                         graphics1.DrawEllipse(Pens.SteelBlue, rct)
-                        Dim w As Integer = 22, h As Integer = 56
-                        Dim dx As Integer = (75 - h) \ 2, dy As Integer = (30 - w) \ 2
-                        Dim rct2 = New Rectangle(x + dx, 25 + dy, h, w)
+                        Dim h As Integer = 22, w As Integer = 56
+                        Dim dx As Integer = (75 - w) \ 2, dy As Integer = (30 - h) \ 2
+                        Dim rct2 = New Rectangle(x + dx, 25 + dy, w, h)
                         Dim sf As New StringFormat
                         sf.Alignment = StringAlignment.Center
                         sf.LineAlignment = StringAlignment.Center
