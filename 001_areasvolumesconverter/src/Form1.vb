@@ -102,7 +102,7 @@ Public Class Form1
 
             Dim bmp As Bitmap = Nothing
 
-            Dim v As String() = Nothing
+            Dim chainUnits As String() = Nothing
             Dim measurements As String() = Nothing
             Dim factors As Integer() = Nothing
             Dim p1 As Pen = Nothing
@@ -112,16 +112,16 @@ Public Class Form1
 
                 If conversion = "area" Then
 
-                    ' Same indices leave v as Nothing, so no diagram is drawn and the result
+                    ' Same indices leave chainUnits as Nothing, so no diagram is drawn and the result
                     ' equals the input.
                     If ComboBox2.SelectedIndex > ComboBox1.SelectedIndex Then
-                        v = areas.Skip(ComboBox1.SelectedIndex).Take(ComboBox2.SelectedIndex + 1 - ComboBox1.SelectedIndex).ToArray()
+                        chainUnits = areas.Skip(ComboBox1.SelectedIndex).Take(ComboBox2.SelectedIndex + 1 - ComboBox1.SelectedIndex).ToArray()
                         measurements = areas
                         factors = areasFactors
                         p1 = pen1
                         p2 = pen2
                     ElseIf ComboBox1.SelectedIndex > ComboBox2.SelectedIndex Then
-                        v = areas.Skip(ComboBox2.SelectedIndex).Take(ComboBox1.SelectedIndex + 1 - ComboBox2.SelectedIndex).ToArray()
+                        chainUnits = areas.Skip(ComboBox2.SelectedIndex).Take(ComboBox1.SelectedIndex + 1 - ComboBox2.SelectedIndex).ToArray()
                         measurements = areas
                         factors = areasFactors
                         ' Pens are swapped so the red arrows always show the direction of the
@@ -134,13 +134,13 @@ Public Class Form1
                 Else
 
                     If ComboBox2.SelectedIndex > ComboBox1.SelectedIndex Then
-                        v = volumes.Skip(ComboBox1.SelectedIndex).Take(ComboBox2.SelectedIndex + 1 - ComboBox1.SelectedIndex).ToArray()
+                        chainUnits = volumes.Skip(ComboBox1.SelectedIndex).Take(ComboBox2.SelectedIndex + 1 - ComboBox1.SelectedIndex).ToArray()
                         measurements = volumes
                         factors = volumesFactors
                         p1 = pen1
                         p2 = pen2
                     ElseIf ComboBox1.SelectedIndex > ComboBox2.SelectedIndex Then
-                        v = volumes.Skip(ComboBox2.SelectedIndex).Take(ComboBox1.SelectedIndex + 1 - ComboBox2.SelectedIndex).ToArray()
+                        chainUnits = volumes.Skip(ComboBox2.SelectedIndex).Take(ComboBox1.SelectedIndex + 1 - ComboBox2.SelectedIndex).ToArray()
                         measurements = volumes
                         factors = volumesFactors
                         p1 = pen2
@@ -151,7 +151,7 @@ Public Class Form1
 
                 Dim x As Integer = 12
 
-                If v IsNot Nothing Then
+                If chainUnits IsNot Nothing Then
 
                     bmp = New Bitmap(499, PictureBox1.Height)
 
@@ -159,7 +159,7 @@ Public Class Form1
 
                     graphics1.Clear(Color.FromArgb(200, 220, 240))
 
-                    For Each m As String In v
+                    For Each m As String In chainUnits
 
                         Dim rct = New Rectangle(x, 25, 75, 30)
                         graphics1.FillEllipse(Brushes.White, rct)
@@ -187,11 +187,11 @@ Public Class Form1
                     p2.CustomStartCap = New Drawing2D.CustomLineCap(arrowPath, Nothing)
 
                     Using brush1 = New SolidBrush(Color.FromName(p1.Color.Name)), brush2 = New SolidBrush(Color.FromName(p2.Color.Name))
-                        For i = 0 To v.GetUpperBound(0) - 1
+                        For i = 0 To chainUnits.GetUpperBound(0) - 1
 
                             graphics1.DrawCurve(p1, {linePoints(i, 0), New Point(linePoints(i, 0).X + 12, 23), New Point(linePoints(i, 0).X + 32, 23), linePoints(i, 1)})
-                            ' The factor for the gap to the right of unit v(i).
-                            Dim n = factors(Array.IndexOf(measurements, v(i))).ToString()
+                            ' The factor for the gap to the right of unit chainUnits(i).
+                            Dim n = factors(Array.IndexOf(measurements, chainUnits(i))).ToString()
                             Dim b = graphics1.MeasureString(n, Font)
                             graphics1.DrawString("* " + n, Font, brush1, (linePoints(i, 0).X + 16) - b.Width / 2, 15 - b.Height / 2)
 
