@@ -105,10 +105,10 @@ Public Class Form1
             Dim chainUnits As String() = Nothing
             Dim measurements As String() = Nothing
             Dim factors As Integer() = Nothing
-            Dim p1 As Pen = Nothing
-            Dim p2 As Pen = Nothing
+            Dim multiplyPen As Pen = Nothing
+            Dim dividePen As Pen = Nothing
 
-            Using pen1 = New Pen(Color.Red, 1.0F), pen2 = New Pen(Color.SteelBlue, 1.0F)
+            Using redPen = New Pen(Color.Red, 1.0F), bluePen = New Pen(Color.SteelBlue, 1.0F)
 
                 If conversion = "area" Then
 
@@ -118,8 +118,8 @@ Public Class Form1
                         chainUnits = areas.Skip(ComboBox1.SelectedIndex).Take(ComboBox2.SelectedIndex + 1 - ComboBox1.SelectedIndex).ToArray()
                         measurements = areas
                         factors = areasFactors
-                        p1 = pen1
-                        p2 = pen2
+                        multiplyPen = redPen
+                        dividePen = bluePen
                     ElseIf ComboBox1.SelectedIndex > ComboBox2.SelectedIndex Then
                         chainUnits = areas.Skip(ComboBox2.SelectedIndex).Take(ComboBox1.SelectedIndex + 1 - ComboBox2.SelectedIndex).ToArray()
                         measurements = areas
@@ -127,8 +127,8 @@ Public Class Form1
                         ' Pens are swapped so the red arrows always show the direction of the
                         ' requested conversion: the top multiply curve when going down the list,
                         ' the bottom divide curve when going up.
-                        p1 = pen2
-                        p2 = pen1
+                        multiplyPen = bluePen
+                        dividePen = redPen
                     End If
 
                 Else
@@ -137,14 +137,14 @@ Public Class Form1
                         chainUnits = volumes.Skip(ComboBox1.SelectedIndex).Take(ComboBox2.SelectedIndex + 1 - ComboBox1.SelectedIndex).ToArray()
                         measurements = volumes
                         factors = volumesFactors
-                        p1 = pen1
-                        p2 = pen2
+                        multiplyPen = redPen
+                        dividePen = bluePen
                     ElseIf ComboBox1.SelectedIndex > ComboBox2.SelectedIndex Then
                         chainUnits = volumes.Skip(ComboBox2.SelectedIndex).Take(ComboBox1.SelectedIndex + 1 - ComboBox2.SelectedIndex).ToArray()
                         measurements = volumes
                         factors = volumesFactors
-                        p1 = pen2
-                        p2 = pen1
+                        multiplyPen = bluePen
+                        dividePen = redPen
                     End If
 
                 End If
@@ -181,22 +181,22 @@ Public Class Form1
                     arrowPath.AddLine(0, 0, -2, -5)
                     arrowPath.AddLine(-2, -5, 2, -5)
 
-                    ' p1 gets the arrowhead at its end and p2 at its start, so the top arrows
+                    ' multiplyPen gets the arrowhead at its end and dividePen at its start, so the top arrows
                     ' point right and the bottom ones point left.
-                    p1.CustomEndCap = New Drawing2D.CustomLineCap(arrowPath, Nothing)
-                    p2.CustomStartCap = New Drawing2D.CustomLineCap(arrowPath, Nothing)
+                    multiplyPen.CustomEndCap = New Drawing2D.CustomLineCap(arrowPath, Nothing)
+                    dividePen.CustomStartCap = New Drawing2D.CustomLineCap(arrowPath, Nothing)
 
-                    Using brush1 = New SolidBrush(Color.FromName(p1.Color.Name)), brush2 = New SolidBrush(Color.FromName(p2.Color.Name))
+                    Using multiplyBrush = New SolidBrush(Color.FromName(multiplyPen.Color.Name)), divideBrush = New SolidBrush(Color.FromName(dividePen.Color.Name))
                         For i = 0 To chainUnits.GetUpperBound(0) - 1
 
-                            graphics1.DrawCurve(p1, {linePoints(i, 0), New Point(linePoints(i, 0).X + 12, 23), New Point(linePoints(i, 0).X + 32, 23), linePoints(i, 1)})
+                            graphics1.DrawCurve(multiplyPen, {linePoints(i, 0), New Point(linePoints(i, 0).X + 12, 23), New Point(linePoints(i, 0).X + 32, 23), linePoints(i, 1)})
                             ' The factor for the gap to the right of unit chainUnits(i).
                             Dim n = factors(Array.IndexOf(measurements, chainUnits(i))).ToString()
-                            Dim b = graphics1.MeasureString(n, Font)
-                            graphics1.DrawString("* " + n, Font, brush1, (linePoints(i, 0).X + 16) - b.Width / 2, 15 - b.Height / 2)
+                            Dim textSize = graphics1.MeasureString(n, Font)
+                            graphics1.DrawString("* " + n, Font, multiplyBrush, (linePoints(i, 0).X + 16) - textSize.Width / 2, 15 - textSize.Height / 2)
 
-                            graphics1.DrawCurve(p2, {New Point(linePoints(i, 0).X, 50), New Point(linePoints(i, 0).X + 12, 57), New Point(linePoints(i, 0).X + 32, 57), New Point(linePoints(i, 1).X, 50)})
-                            graphics1.DrawString("/ " + n, Font, brush2, (linePoints(i, 0).X + 16) - b.Width / 2, 65 - b.Height / 2)
+                            graphics1.DrawCurve(dividePen, {New Point(linePoints(i, 0).X, 50), New Point(linePoints(i, 0).X + 12, 57), New Point(linePoints(i, 0).X + 32, 57), New Point(linePoints(i, 1).X, 50)})
+                            graphics1.DrawString("/ " + n, Font, divideBrush, (linePoints(i, 0).X + 16) - textSize.Width / 2, 65 - textSize.Height / 2)
 
                         Next
                     End Using
