@@ -35,12 +35,12 @@ Public Class Form1
         If tsmi Is AreaToolStripMenuItem Then
             ' Separate copies, because two combos bound to the same array share one position and
             ' would always show the same unit.
-            ComboBox1.DataSource = CType(areas.Clone(), String())
-            ComboBox2.DataSource = CType(areas.Clone(), String())
+            ComboBox1.DataSource = areas.Clone()
+            ComboBox2.DataSource = areas.Clone()
             conversion = "area"
         Else
-            ComboBox1.DataSource = CType(volumes.Clone(), String())
-            ComboBox2.DataSource = CType(volumes.Clone(), String())
+            ComboBox1.DataSource = volumes.Clone()
+            ComboBox2.DataSource = volumes.Clone()
             conversion = "volume"
         End If
 
