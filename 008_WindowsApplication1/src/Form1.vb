@@ -67,7 +67,7 @@ Public Class Form1
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
         Dim value As Decimal
-        Dim tmp As Decimal
+        Dim baseValue As Decimal
 
         If Decimal.TryParse(TextBox1.Text, value) Then
 
@@ -76,12 +76,12 @@ Public Class Form1
                 ' unitValue counts units per gram or metre, so dividing gives the base unit and
                 ' multiplying converts to the target: 5 kg / 0.001 = 5000 g, times 1000 = 5000000
                 ' mg.
-                tmp = value / CDec(ComboBox2.SelectedValue)
-                TransparentRichTextBox1.Text = String.Format("{0}{1} divided by ({2}) = ({3})g{4}({3})g times ({5}) = ({7}){6}", value, New Regex("(?<=\().+(?=\))").Match(ComboBox2.Text).Value, getScientificNotation(ComboBox2.SelectedValue), getScientificNotation(tmp), Environment.NewLine, getScientificNotation(ComboBox3.SelectedValue), New Regex("(?<=\().+(?=\))").Match(ComboBox3.Text).Value, getScientificNotation(tmp * CDec(ComboBox3.SelectedValue)))
+                baseValue = value / CDec(ComboBox2.SelectedValue)
+                TransparentRichTextBox1.Text = String.Format("{0}{1} divided by ({2}) = ({3})g{4}({3})g times ({5}) = ({7}){6}", value, New Regex("(?<=\().+(?=\))").Match(ComboBox2.Text).Value, getScientificNotation(ComboBox2.SelectedValue), getScientificNotation(baseValue), Environment.NewLine, getScientificNotation(ComboBox3.SelectedValue), New Regex("(?<=\().+(?=\))").Match(ComboBox3.Text).Value, getScientificNotation(baseValue * CDec(ComboBox3.SelectedValue)))
             Else
 
-                tmp = value / CDec(ComboBox2.SelectedValue)
-                TransparentRichTextBox1.Text = String.Format("{0}{1} divided by ({2}) = ({3})m{4}({3})m times ({5}) = ({7}){6}", value, New Regex("(?<=\().+(?=\))").Match(ComboBox2.Text).Value, getScientificNotation(ComboBox2.SelectedValue), getScientificNotation(tmp), Environment.NewLine, getScientificNotation(ComboBox3.SelectedValue), New Regex("(?<=\().+(?=\))").Match(ComboBox3.Text).Value, getScientificNotation(tmp * CDec(ComboBox3.SelectedValue)))
+                baseValue = value / CDec(ComboBox2.SelectedValue)
+                TransparentRichTextBox1.Text = String.Format("{0}{1} divided by ({2}) = ({3})m{4}({3})m times ({5}) = ({7}){6}", value, New Regex("(?<=\().+(?=\))").Match(ComboBox2.Text).Value, getScientificNotation(ComboBox2.SelectedValue), getScientificNotation(baseValue), Environment.NewLine, getScientificNotation(ComboBox3.SelectedValue), New Regex("(?<=\().+(?=\))").Match(ComboBox3.Text).Value, getScientificNotation(baseValue * CDec(ComboBox3.SelectedValue)))
             End If
         End If
 
