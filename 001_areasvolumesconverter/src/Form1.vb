@@ -186,7 +186,7 @@ Public Class Form1
                     multiplyPen.CustomEndCap = New Drawing2D.CustomLineCap(arrowPath, Nothing)
                     dividePen.CustomStartCap = New Drawing2D.CustomLineCap(arrowPath, Nothing)
 
-                    Using multiplyBrush = New SolidBrush(Color.FromName(multiplyPen.Color.Name)), divideBrush = New SolidBrush(Color.FromName(dividePen.Color.Name))
+                    Using multiplyBrush = New SolidBrush(multiplyPen.Color), divideBrush = New SolidBrush(dividePen.Color)
                         For i = 0 To chainUnits.GetUpperBound(0) - 1
 
                             graphics1.DrawCurve(multiplyPen, {linePoints(i, 0), New Point(linePoints(i, 0).X + 12, 23), New Point(linePoints(i, 0).X + 32, 23), linePoints(i, 1)})
