@@ -339,32 +339,32 @@ Public Class solution
             ' ones are written above or below.
             If oldNumerator1 > 0 And oldDenominator1 > 0 Then
                 Dim lastWidths = {textWidths(0, 1), textWidths(0, 3)}
-                ' Half the width difference, the same centring that drawFraction1 uses, so the
+                ' Half the width difference, the same centring that drawFraction uses, so the
                 ' strike line sits over the narrower number.
                 Dim offset As Integer = Math.Abs((lastWidths(0) - lastWidths(1)) \ 2)
                 Dim totalLength As Integer
-                ' Keeps the left edge, because drawFraction1 moves startX past the fraction
+                ' Keeps the left edge, because drawFraction moves startX past the fraction
                 ' through ByRef.
                 totalLength = startX
-                drawFraction1(mathGraph, lastWidths, {oldNumerator1, oldDenominator1}, inputHeights, startX, startHeight)
+                drawFraction(mathGraph, lastWidths, {oldNumerator1, oldDenominator1}, inputHeights, startX, startHeight)
                 strikeOut(mathGraph, lastWidths, {numerator1, denominator1}, inputHeights, totalLength, startHeight, offset, "both")
             ElseIf oldNumerator1 > 0 And oldDenominator1 = 0 Then
                 Dim lastWidths = {textWidths(0, 1), textWidths(0, 2)}
                 Dim offset As Integer = Math.Abs((lastWidths(0) - lastWidths(1)) \ 2)
                 Dim totalLength As Integer
                 totalLength = startX
-                drawFraction1(mathGraph, lastWidths, {oldNumerator1, denominator1}, inputHeights, startX, startHeight)
+                drawFraction(mathGraph, lastWidths, {oldNumerator1, denominator1}, inputHeights, startX, startHeight)
                 strikeOut(mathGraph, lastWidths, {numerator1, denominator1}, inputHeights, totalLength, startHeight, offset, "top")
             ElseIf oldNumerator1 = 0 And oldDenominator1 > 0 Then
                 Dim lastWidths = {textWidths(0, 0), textWidths(0, 3)}
                 Dim offset As Integer = Math.Abs((lastWidths(0) - lastWidths(1)) \ 2)
                 Dim totalLength As Integer
                 totalLength = startX
-                drawFraction1(mathGraph, lastWidths, {numerator1, oldDenominator1}, inputHeights, startX, startHeight)
+                drawFraction(mathGraph, lastWidths, {numerator1, oldDenominator1}, inputHeights, startX, startHeight)
                 strikeOut(mathGraph, lastWidths, {numerator1, denominator1}, inputHeights, totalLength, startHeight, offset, "bottom")
             ElseIf oldNumerator1 = 0 And oldDenominator1 = 0 Then
                 Dim lastWidths = {textWidths(0, 0), textWidths(0, 2)}
-                drawFraction1(mathGraph, lastWidths, {numerator1, denominator1}, inputHeights, startX, startHeight)
+                drawFraction(mathGraph, lastWidths, {numerator1, denominator1}, inputHeights, startX, startHeight)
             End If
 
             mathGraph.DrawString(operator0, largeFont, Brushes.Black, startX, startHeight)
@@ -375,25 +375,25 @@ Public Class solution
                 Dim offset As Integer = Math.Abs((lastWidths(0) - lastWidths(1)) \ 2)
                 Dim totalLength As Integer
                 totalLength = startX
-                drawFraction1(mathGraph, lastWidths, {oldNumerator2, oldDenominator2}, inputHeights, startX, startHeight)
+                drawFraction(mathGraph, lastWidths, {oldNumerator2, oldDenominator2}, inputHeights, startX, startHeight)
                 strikeOut(mathGraph, lastWidths, {numerator2, denominator2}, inputHeights, totalLength, startHeight, offset, "both")
             ElseIf oldNumerator2 > 0 And oldDenominator2 = 0 Then
                 Dim lastWidths = {textWidths(1, 1), textWidths(1, 2)}
                 Dim offset As Integer = Math.Abs((lastWidths(0) - lastWidths(1)) \ 2)
                 Dim totalLength As Integer
                 totalLength = startX
-                drawFraction1(mathGraph, lastWidths, {oldNumerator2, denominator2}, inputHeights, startX, startHeight)
+                drawFraction(mathGraph, lastWidths, {oldNumerator2, denominator2}, inputHeights, startX, startHeight)
                 strikeOut(mathGraph, lastWidths, {numerator2, denominator2}, inputHeights, totalLength, startHeight, offset, "top")
             ElseIf oldNumerator2 = 0 And oldDenominator2 > 0 Then
                 Dim lastWidths = {textWidths(1, 0), textWidths(1, 3)}
                 Dim offset As Integer = Math.Abs((lastWidths(0) - lastWidths(1)) \ 2)
                 Dim totalLength As Integer
                 totalLength = startX
-                drawFraction1(mathGraph, lastWidths, {numerator2, oldDenominator2}, inputHeights, startX, startHeight)
+                drawFraction(mathGraph, lastWidths, {numerator2, oldDenominator2}, inputHeights, startX, startHeight)
                 strikeOut(mathGraph, lastWidths, {numerator2, denominator2}, inputHeights, totalLength, startHeight, offset, "bottom")
             ElseIf oldNumerator2 = 0 And oldDenominator2 = 0 Then
                 Dim lastWidths = {textWidths(1, 0), textWidths(1, 2)}
-                drawFraction1(mathGraph, lastWidths, {numerator2, denominator2}, inputHeights, startX, startHeight)
+                drawFraction(mathGraph, lastWidths, {numerator2, denominator2}, inputHeights, startX, startHeight)
             End If
 
 
@@ -416,10 +416,10 @@ Public Class solution
             Dim textWidths As Integer()
             If numerator0 > 0 Then
                 textWidths = {mathGraph.MeasureString(numerator0.ToString, smallFont).Width, mathGraph.MeasureString(denominator0.ToString, smallFont).Width}
-                drawFraction1(mathGraph, textWidths, {numerator0, denominator0}, inputHeights, startX, startHeight)
+                drawFraction(mathGraph, textWidths, {numerator0, denominator0}, inputHeights, startX, startHeight)
             Else
                 textWidths = {mathGraph.MeasureString(numerator00.ToString, smallFont).Width, mathGraph.MeasureString(denominator00.ToString, smallFont).Width}
-                drawFraction1(mathGraph, textWidths, {numerator00, denominator00}, inputHeights, startX, startHeight)
+                drawFraction(mathGraph, textWidths, {numerator00, denominator00}, inputHeights, startX, startHeight)
             End If
 
         End If
@@ -439,7 +439,7 @@ Public Class solution
     ''' Draws values(0) over values(1) with a bar at startY plus one small line height. It moves
     ''' startX right by the wider width, so the caller continues drawing after the fraction.
     ''' </summary>
-    Private Sub drawFraction1(gr As Graphics, widths As Integer(), values As Integer(), inHeights As Integer(), ByRef startX As Integer, startY As Integer)
+    Private Sub drawFraction(gr As Graphics, widths As Integer(), values As Integer(), inHeights As Integer(), ByRef startX As Integer, startY As Integer)
         Dim avgWdth As Integer
         If widths(0) > widths(1) Then
             avgWdth = (widths(0) - widths(1)) \ 2
