@@ -252,16 +252,16 @@ Public Class solution
             ' The narrower of numerator and denominator is moved right by half the width
             ' difference. For widths 20 and 12 that is 4 pixels. The bar spans the wider one.
             Dim textWidths As Integer() = {mathGraph.MeasureString(numerator1.ToString, smallFont).Width, mathGraph.MeasureString(denominator1.ToString, smallFont).Width}
-            Dim averageWidth As Integer
+            Dim offset As Integer
             If textWidths(0) > textWidths(1) Then
-                averageWidth = (textWidths(0) - textWidths(1)) \ 2
+                offset = (textWidths(0) - textWidths(1)) \ 2
                 mathGraph.DrawString(numerator1.ToString, smallFont, Brushes.Black, startX, startHeight)
-                mathGraph.DrawString(denominator1.ToString, smallFont, Brushes.Black, startX + averageWidth, startHeight + inputHeights(1))
+                mathGraph.DrawString(denominator1.ToString, smallFont, Brushes.Black, startX + offset, startHeight + inputHeights(1))
                 mathGraph.DrawLine(Pens.Black, startX, startHeight + inputHeights(1), startX + textWidths(0), startHeight + inputHeights(1))
                 startX += textWidths(0)
             ElseIf textWidths(1) > textWidths(0) Then
-                averageWidth = (textWidths(1) - textWidths(0)) \ 2
-                mathGraph.DrawString(numerator1.ToString, smallFont, Brushes.Black, startX + averageWidth, startHeight)
+                offset = (textWidths(1) - textWidths(0)) \ 2
+                mathGraph.DrawString(numerator1.ToString, smallFont, Brushes.Black, startX + offset, startHeight)
                 mathGraph.DrawString(denominator1.ToString, smallFont, Brushes.Black, startX, startHeight + inputHeights(1))
                 mathGraph.DrawLine(Pens.Black, startX, startHeight + inputHeights(1), startX + textWidths(1), startHeight + inputHeights(1))
                 startX += textWidths(1)
@@ -283,14 +283,14 @@ Public Class solution
             End If
             textWidths = {mathGraph.MeasureString(numerator2.ToString, smallFont).Width, mathGraph.MeasureString(denominator2.ToString, smallFont).Width}
             If textWidths(0) > textWidths(1) Then
-                averageWidth = (textWidths(0) - textWidths(1)) \ 2
+                offset = (textWidths(0) - textWidths(1)) \ 2
                 mathGraph.DrawString(numerator2.ToString, smallFont, Brushes.Black, startX, startHeight)
-                mathGraph.DrawString(denominator2.ToString, smallFont, Brushes.Black, startX + averageWidth, startHeight + inputHeights(1))
+                mathGraph.DrawString(denominator2.ToString, smallFont, Brushes.Black, startX + offset, startHeight + inputHeights(1))
                 mathGraph.DrawLine(Pens.Black, startX, startHeight + inputHeights(1), startX + textWidths(0), startHeight + inputHeights(1))
                 startX += textWidths(0)
             ElseIf textWidths(1) > textWidths(0) Then
-                averageWidth = (textWidths(1) - textWidths(0)) \ 2
-                mathGraph.DrawString(numerator2.ToString, smallFont, Brushes.Black, startX + averageWidth, startHeight)
+                offset = (textWidths(1) - textWidths(0)) \ 2
+                mathGraph.DrawString(numerator2.ToString, smallFont, Brushes.Black, startX + offset, startHeight)
                 mathGraph.DrawString(denominator2.ToString, smallFont, Brushes.Black, startX, startHeight + inputHeights(1))
                 mathGraph.DrawLine(Pens.Black, startX, startHeight + inputHeights(1), startX + textWidths(1), startHeight + inputHeights(1))
                 startX += textWidths(1)
@@ -440,16 +440,16 @@ Public Class solution
     ''' startX right by the wider width, so the caller continues drawing after the fraction.
     ''' </summary>
     Private Sub drawFraction(gr As Graphics, widths As Integer(), values As Integer(), inHeights As Integer(), ByRef startX As Integer, startY As Integer)
-        Dim avgWdth As Integer
+        Dim offset As Integer
         If widths(0) > widths(1) Then
-            avgWdth = (widths(0) - widths(1)) \ 2
+            offset = (widths(0) - widths(1)) \ 2
             gr.DrawString(values(0).ToString, smallFont, Brushes.Black, startX, startY)
-            gr.DrawString(values(1).ToString, smallFont, Brushes.Black, startX + avgWdth, startY + inHeights(1))
+            gr.DrawString(values(1).ToString, smallFont, Brushes.Black, startX + offset, startY + inHeights(1))
             gr.DrawLine(Pens.Black, startX, startY + inHeights(1), startX + widths(0), startY + inHeights(1))
             startX += widths(0)
         ElseIf widths(1) > widths(0) Then
-            avgWdth = (widths(1) - widths(0)) \ 2
-            gr.DrawString(values(0).ToString, smallFont, Brushes.Black, startX + avgWdth, startY)
+            offset = (widths(1) - widths(0)) \ 2
+            gr.DrawString(values(0).ToString, smallFont, Brushes.Black, startX + offset, startY)
             gr.DrawString(values(1).ToString, smallFont, Brushes.Black, startX, startY + inHeights(1))
             gr.DrawLine(Pens.Black, startX, startY + inHeights(1), startX + widths(1), startY + inHeights(1))
             startX += widths(1)
