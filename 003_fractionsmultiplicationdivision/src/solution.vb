@@ -342,26 +342,26 @@ Public Class solution
                 ' Half the width difference, the same centring that drawFraction uses, so the
                 ' strike line sits over the narrower number.
                 Dim offset As Integer = Math.Abs((lastWidths(0) - lastWidths(1)) \ 2)
-                Dim totalLength As Integer
+                Dim leftEdge As Integer
                 ' Keeps the left edge, because drawFraction moves startX past the fraction
                 ' through ByRef.
-                totalLength = startX
+                leftEdge = startX
                 drawFraction(mathGraph, lastWidths, {oldNumerator1, oldDenominator1}, inputHeights, startX, startHeight)
-                strikeOut(mathGraph, lastWidths, {numerator1, denominator1}, inputHeights, totalLength, startHeight, offset, "both")
+                strikeOut(mathGraph, lastWidths, {numerator1, denominator1}, inputHeights, leftEdge, startHeight, offset, "both")
             ElseIf oldNumerator1 > 0 And oldDenominator1 = 0 Then
                 Dim lastWidths = {textWidths(0, 1), textWidths(0, 2)}
                 Dim offset As Integer = Math.Abs((lastWidths(0) - lastWidths(1)) \ 2)
-                Dim totalLength As Integer
-                totalLength = startX
+                Dim leftEdge As Integer
+                leftEdge = startX
                 drawFraction(mathGraph, lastWidths, {oldNumerator1, denominator1}, inputHeights, startX, startHeight)
-                strikeOut(mathGraph, lastWidths, {numerator1, denominator1}, inputHeights, totalLength, startHeight, offset, "top")
+                strikeOut(mathGraph, lastWidths, {numerator1, denominator1}, inputHeights, leftEdge, startHeight, offset, "top")
             ElseIf oldNumerator1 = 0 And oldDenominator1 > 0 Then
                 Dim lastWidths = {textWidths(0, 0), textWidths(0, 3)}
                 Dim offset As Integer = Math.Abs((lastWidths(0) - lastWidths(1)) \ 2)
-                Dim totalLength As Integer
-                totalLength = startX
+                Dim leftEdge As Integer
+                leftEdge = startX
                 drawFraction(mathGraph, lastWidths, {numerator1, oldDenominator1}, inputHeights, startX, startHeight)
-                strikeOut(mathGraph, lastWidths, {numerator1, denominator1}, inputHeights, totalLength, startHeight, offset, "bottom")
+                strikeOut(mathGraph, lastWidths, {numerator1, denominator1}, inputHeights, leftEdge, startHeight, offset, "bottom")
             ElseIf oldNumerator1 = 0 And oldDenominator1 = 0 Then
                 Dim lastWidths = {textWidths(0, 0), textWidths(0, 2)}
                 drawFraction(mathGraph, lastWidths, {numerator1, denominator1}, inputHeights, startX, startHeight)
@@ -373,24 +373,24 @@ Public Class solution
             If oldNumerator2 > 0 And oldDenominator2 > 0 Then
                 Dim lastWidths = {textWidths(1, 1), textWidths(1, 3)}
                 Dim offset As Integer = Math.Abs((lastWidths(0) - lastWidths(1)) \ 2)
-                Dim totalLength As Integer
-                totalLength = startX
+                Dim leftEdge As Integer
+                leftEdge = startX
                 drawFraction(mathGraph, lastWidths, {oldNumerator2, oldDenominator2}, inputHeights, startX, startHeight)
-                strikeOut(mathGraph, lastWidths, {numerator2, denominator2}, inputHeights, totalLength, startHeight, offset, "both")
+                strikeOut(mathGraph, lastWidths, {numerator2, denominator2}, inputHeights, leftEdge, startHeight, offset, "both")
             ElseIf oldNumerator2 > 0 And oldDenominator2 = 0 Then
                 Dim lastWidths = {textWidths(1, 1), textWidths(1, 2)}
                 Dim offset As Integer = Math.Abs((lastWidths(0) - lastWidths(1)) \ 2)
-                Dim totalLength As Integer
-                totalLength = startX
+                Dim leftEdge As Integer
+                leftEdge = startX
                 drawFraction(mathGraph, lastWidths, {oldNumerator2, denominator2}, inputHeights, startX, startHeight)
-                strikeOut(mathGraph, lastWidths, {numerator2, denominator2}, inputHeights, totalLength, startHeight, offset, "top")
+                strikeOut(mathGraph, lastWidths, {numerator2, denominator2}, inputHeights, leftEdge, startHeight, offset, "top")
             ElseIf oldNumerator2 = 0 And oldDenominator2 > 0 Then
                 Dim lastWidths = {textWidths(1, 0), textWidths(1, 3)}
                 Dim offset As Integer = Math.Abs((lastWidths(0) - lastWidths(1)) \ 2)
-                Dim totalLength As Integer
-                totalLength = startX
+                Dim leftEdge As Integer
+                leftEdge = startX
                 drawFraction(mathGraph, lastWidths, {numerator2, oldDenominator2}, inputHeights, startX, startHeight)
-                strikeOut(mathGraph, lastWidths, {numerator2, denominator2}, inputHeights, totalLength, startHeight, offset, "bottom")
+                strikeOut(mathGraph, lastWidths, {numerator2, denominator2}, inputHeights, leftEdge, startHeight, offset, "bottom")
             ElseIf oldNumerator2 = 0 And oldDenominator2 = 0 Then
                 Dim lastWidths = {textWidths(1, 0), textWidths(1, 2)}
                 drawFraction(mathGraph, lastWidths, {numerator2, denominator2}, inputHeights, startX, startHeight)
