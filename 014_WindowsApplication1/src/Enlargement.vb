@@ -136,15 +136,15 @@ Public Class Enlargement
             Next
         Else
             ' Here col and row carry grid coordinates, which ic2X and ir2Y turn back into pixels.
-            Dim displaceList As List(Of interSectionPoints) = New List(Of interSectionPoints)(Array.ConvertAll(shapePoints.ToArray, New Converter(Of interSectionPoints, interSectionPoints)(Function(ip As interSectionPoints) New interSectionPoints With {.col = ip.gridCol, .row = ip.gridRow})))
+            Dim gridList As List(Of interSectionPoints) = New List(Of interSectionPoints)(Array.ConvertAll(shapePoints.ToArray, New Converter(Of interSectionPoints, interSectionPoints)(Function(ip As interSectionPoints) New interSectionPoints With {.col = ip.gridCol, .row = ip.gridRow})))
 
-            Dim points() As Point = Array.ConvertAll(displaceList.ToArray, New Converter(Of interSectionPoints, Point)(Function(ip As interSectionPoints) New Point(ic2X(ip.col), ir2Y(ip.row))))
+            Dim points() As Point = Array.ConvertAll(gridList.ToArray, New Converter(Of interSectionPoints, Point)(Function(ip As interSectionPoints) New Point(ic2X(ip.col), ir2Y(ip.row))))
             Dim [center] As New Point(ic2X(x), ir2Y(y))
-            Dim offTrackList As List(Of Point) = New List(Of Point)
+            Dim imagePoints As List(Of Point) = New List(Of Point)
 
             For i As Integer = 0 To points.GetUpperBound(0)
-                Dim bowtieX As Integer
-                Dim bowtieY As Integer
+                Dim imageX As Integer
+                Dim imageY As Integer
                 Dim lineLength As Integer = measurement.lineLength([center], points(i))
                 ' The minus sign shifts the angle by 180 degrees, so the image lands on the far
                 ' side of the centre.
@@ -154,22 +154,22 @@ Public Class Enlargement
 
                 Dim enlargedPointAngle As Single = Math.PI * (lineAngle / 180)
 
-                bowtieX = CInt([center].X + (Math.Cos(enlargedPointAngle) * enlargedLength))
+                imageX = CInt([center].X + (Math.Cos(enlargedPointAngle) * enlargedLength))
                 ' Screen y grows downward, so the sine term is subtracted.
-                bowtieY = CInt([center].Y - (Math.Sin(enlargedPointAngle) * enlargedLength))
+                imageY = CInt([center].Y - (Math.Sin(enlargedPointAngle) * enlargedLength))
 
                 ' Reusing the x or y of an earlier image vertex within 3 pixels absorbs rounding,
                 ' so edges meant to be straight stay straight. A miss yields Point.Empty, which
                 ' the Nothing tests below read as no match.
-                Dim Xmatched As Point = offTrackList.FirstOrDefault(Function(p) p.X >= bowtieX - 3 And p.X <= bowtieX + 3)
-                Dim Ymatched As Point = offTrackList.FirstOrDefault(Function(p) p.Y >= bowtieY - 3 And p.Y <= bowtieY + 3)
+                Dim Xmatched As Point = imagePoints.FirstOrDefault(Function(p) p.X >= imageX - 3 And p.X <= imageX + 3)
+                Dim Ymatched As Point = imagePoints.FirstOrDefault(Function(p) p.Y >= imageY - 3 And p.Y <= imageY + 3)
 
-                If Xmatched <> Nothing Then bowtieX = Xmatched.X
-                If Ymatched <> Nothing Then bowtieY = Ymatched.Y
-                offTrackList.Add(New Point(bowtieX, bowtieY))
+                If Xmatched <> Nothing Then imageX = Xmatched.X
+                If Ymatched <> Nothing Then imageY = Ymatched.Y
+                imagePoints.Add(New Point(imageX, imageY))
             Next
             ' Repeats the first vertex so DrawLines closes the image outline.
-            offTrackList.Add(offTrackList(0))
+            imagePoints.Add(imagePoints(0))
 
             Dim dashpen As New Pen(Color.LimeGreen) With {.DashStyle = Drawing2D.DashStyle.Dash}
 
@@ -177,14 +177,14 @@ Public Class Enlargement
                 For i As Integer = 0 To points.GetUpperBound(0)
                     ' For a positive factor, each ray runs to whichever of the two vertices lies
                     ' farther from the centre.
-                    e.Graphics.DrawLine(dashpen, [center], If(nudScale.Value > 1, offTrackList(i), points(i)))
+                    e.Graphics.DrawLine(dashpen, [center], If(nudScale.Value > 1, imagePoints(i), points(i)))
                 Next
             Else
                 ' With a negative factor the two vertices lie on opposite sides of the centre, so
                 ' both half-rays are drawn.
                 For i As Integer = 0 To points.GetUpperBound(0)
                     e.Graphics.DrawLine(dashpen, [center], points(i))
-                    e.Graphics.DrawLine(dashpen, [center], offTrackList(i))
+                    e.Graphics.DrawLine(dashpen, [center], imagePoints(i))
                 Next
             End If
 
@@ -192,8 +192,8 @@ Public Class Enlargement
             ' DrawLines leaves the outline open, and this line closes it.
             e.Graphics.DrawLine(New Pen(Color.Red, 3), colPoints(shapePoints.Last.col), rowPoints(shapePoints.Last.row), colPoints(shapePoints.First.col), rowPoints(shapePoints.First.row))
 
-            Dim penOfftrack As New Pen(Color.Blue, 2) With {.DashStyle = Drawing2D.DashStyle.Dash}
-            e.Graphics.DrawLines(penOfftrack, offTrackList.ToArray)
+            Dim imagePen As New Pen(Color.Blue, 2) With {.DashStyle = Drawing2D.DashStyle.Dash}
+            e.Graphics.DrawLines(imagePen, imagePoints.ToArray)
         End If
         e.Graphics.DrawLine(New Pen(Color.LimeGreen, 2), ic2X(Convert.ToInt32(nudXPosition.Value)) - 8, ir2Y(Convert.ToInt32(nudYPosition.Value)), ic2X(Convert.ToInt32(nudXPosition.Value)) + 8, ir2Y(Convert.ToInt32(nudYPosition.Value)))
         e.Graphics.DrawLine(New Pen(Color.LimeGreen, 2), ic2X(Convert.ToInt32(nudXPosition.Value)), ir2Y(Convert.ToInt32(nudYPosition.Value)) - 8, ic2X(Convert.ToInt32(nudXPosition.Value)), ir2Y(Convert.ToInt32(nudYPosition.Value)) + 8)
