@@ -427,12 +427,12 @@ Public Class solution
 
         ' Height grows with each step, one 80-pixel band per step image.
         stepImages(0) = New Bitmap(300, (stepImages.Count - 1) * 80)
-        Dim sbgr = Graphics.FromImage(stepImages(0))
+        Dim combinedGraph = Graphics.FromImage(stepImages(0))
         For stepImageI = 1 To stepImages.Count - 1
             ' Step image i is placed at y = (i - 1) * 80, below the one before it.
-            sbgr.DrawImage(stepImages(stepImageI), New Point(0, (stepImageI - 1) * 80))
+            combinedGraph.DrawImage(stepImages(stepImageI), New Point(0, (stepImageI - 1) * 80))
         Next
-        sbgr.Dispose()
+        combinedGraph.Dispose()
         Return stepImages(0)
     End Function
     ''' <summary>
