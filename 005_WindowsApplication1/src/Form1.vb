@@ -16,12 +16,12 @@ Public Class Form1
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         If (ListBox1.Items.Count = 0) Then Exit Sub
-        MsgBox(CType(ListBox1.Items, System.Collections.IEnumerable).Cast(Of String).Average(Function(c) CDec(c)))
+        MsgBox(ListBox1.Items.Cast(Of String).Average(Function(c) CDec(c)))
     End Sub
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         If (ListBox1.Items.Count = 0) Then Exit Sub
         ' Sorting by numeric value puts "10" after "9".
-        Dim arr() As String = CType(ListBox1.Items, System.Collections.IEnumerable).Cast(Of String).OrderBy(Function(c) CDec(c)).ToArray
+        Dim arr() As String = ListBox1.Items.Cast(Of String).OrderBy(Function(c) CDec(c)).ToArray
         If (ListBox1.Items.Count Mod 2 = 1) Then
             ' With 5 items, Floor(2.5) = 2 is the middle index.
             MsgBox(arr(Math.Floor(ListBox1.Items.Count / 2)))
@@ -32,7 +32,7 @@ Public Class Form1
     End Sub
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         If (ListBox1.Items.Count = 0) Then Exit Sub
-        Dim arr() As String = CType(ListBox1.Items, System.Collections.IEnumerable).Cast(Of String).OrderBy(Function(c) CDec(c)).ToArray
+        Dim arr() As String = ListBox1.Items.Cast(Of String).OrderBy(Function(c) CDec(c)).ToArray
         ' Each entry is counted by value, so {"1","2","2.0"} gives {1,2,2}.
         Dim cnt() As Integer = Array.ConvertAll(Of String, Integer)(arr, Function(s1) arr.Count(Function(s2) CDec(s2) = CDec(s1)))
         Dim Modes As New List(Of String)
