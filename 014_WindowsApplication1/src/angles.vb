@@ -4,26 +4,26 @@ Public Class angles
     End Function
 
     Public Shared Function FindAngle(ByVal p1 As Point, ByVal p2 As Point) As Integer
-        Dim ef As Integer
+        Dim angle As Integer
         ' A vertical line divides by 0, and Atan of the infinity gives 90 or -90. Only identical
         ' points, whose 0 / 0 has no angle, divide by 1 instead.
-        ef = Math.Round(Math.Atan((p1.Y - p2.Y) / If(p1 = p2, 1, (p1.X - p2.X))) * (180 / Math.PI), 0)
+        angle = Math.Round(Math.Atan((p1.Y - p2.Y) / If(p1 = p2, 1, (p1.X - p2.X))) * (180 / Math.PI), 0)
         ' Horizontal lines resolve here; identical points fall through.
-        If ef = 0 Then
+        If angle = 0 Then
             If p1.X > p2.X Then Return 180
             If p2.X > p1.X Then Return 0
         End If
         ' Screen Y grows downward, so p2 above p1 yields 180 to 360; offset (10,-10) gives -45 +
         ' 360 = 315.
         If p2.Y <= p1.Y Then
-            If ef > 0 Then
-                ef += 180
+            If angle > 0 Then
+                angle += 180
             Else
-                ef += 360
+                angle += 360
             End If
         Else
-            If ef < 0 Then ef += 180
+            If angle < 0 Then angle += 180
         End If
-        Return ef
+        Return angle
     End Function
 End Class
