@@ -126,14 +126,12 @@ Public Class Rotation
 
 		'adds labels
 		For i = -8 To 8
-			Dim sizeLabel As SizeF = e.Graphics.MeasureString(i.ToString, New Font(Font.FontFamily, 7))
-			Dim labelLength As Integer = CInt(sizeLabel.Width)
+			Dim labelLength As Integer = e.Graphics.MeasureString(i.ToString, New Font(Font.FontFamily, 7)).Width
 			e.Graphics.DrawString(i.ToString, New Font(Font.FontFamily, 7), Brushes.Black, (25 + (((i + 8) * 25)) - labelLength), 276)
 		Next
 
 		For i = -6 To 10
-			Dim sizeLabel As SizeF = e.Graphics.MeasureString(i.ToString, New Font(Font.FontFamily, 7))
-			Dim labelLength As Integer = CInt(sizeLabel.Width)
+			Dim labelLength As Integer = e.Graphics.MeasureString(i.ToString, New Font(Font.FontFamily, 7)).Width
 			e.Graphics.DrawString(i.ToString, New Font(Font.FontFamily, 7), Brushes.Black, 225 - labelLength, 426 - ((i + 6) * 25))
 		Next
 
