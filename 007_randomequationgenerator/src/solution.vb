@@ -63,10 +63,10 @@ Public Class solution
             Dim lowCD As Integer
             ' With more than two denominators the first three are combined; fewer than two throws
             ' and ends in 0.
-            Dim bendNums = denominators.Count > 2
-            If bendNums = True Then
-                Dim bmdn As Integer = lowestCommonDenominator(denominators(0), denominators(1))
-                lowCD = lowestCommonDenominator(bmdn, denominators(2))
+            Dim moreThanTwo = denominators.Count > 2
+            If moreThanTwo = True Then
+                Dim firstTwoCD As Integer = lowestCommonDenominator(denominators(0), denominators(1))
+                lowCD = lowestCommonDenominator(firstTwoCD, denominators(2))
             Else
                 lowCD = lowestCommonDenominator(denominators(0), denominators(1))
             End If
