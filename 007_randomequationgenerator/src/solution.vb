@@ -36,28 +36,28 @@ Public Class solution
         Try
             Me._steps = New List(Of line)
             ' Each term needs digits before x, a spaced sign, a constant and " / " with a divisor.
-            Dim exequationParts =
+            Dim pattern =
         New Regex("\d+x\s(\+|\-)\s(\-)*\d+\s\/\s(\-)*\d+")
-            Dim nXMatch = exequationParts.Matches(s)
+            Dim termMatches = pattern.Matches(s)
 
             Dim count As Integer = 0
             Dim nLine As New line
-            For Each nMatch As Match In nXMatch
+            For Each nMatch As Match In termMatches
                 Dim nPart As New part(nMatch.Value, part.partStyle.general)
                 nLine.parts.Add(nPart)
 
             Next
-            exequationParts =
+            pattern =
        New Regex("(?<=\d+\s)(\+|\-|\=)?(?=\s)")
-            For Each nMatch As Match In exequationParts.Matches(s)
+            For Each nMatch As Match In pattern.Matches(s)
                 nLine.mathOperator.Add(nMatch.Value)
             Next
 
             Me.steps.Add(nLine)
-            exequationParts =
+            pattern =
       New Regex("\/\s\d+")
             Dim denominators As New List(Of String)
-            For Each nMatch As Match In exequationParts.Matches(s)
+            For Each nMatch As Match In pattern.Matches(s)
                 denominators.Add(CInt(nMatch.Value.Replace("/ ", "")))
             Next
             Dim lowCD As Integer
