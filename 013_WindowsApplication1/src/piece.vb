@@ -18,7 +18,7 @@ Public Class piece
     Const VK_RSHIFT As Integer = &HA1
 
     'Point types for the piece's outline path.
-    Private ppts() As Byte = {1, 1, 1, 1, 1}
+    Private pointTypes() As Byte = {1, 1, 1, 1, 1}
 
     '(N, NE, E, SE, S, SW, W, NW)
     Private directions() As String = {"N", "NE", "E", "SE", "S", "SW", "W", "NW"}
@@ -59,7 +59,7 @@ Public Class piece
             Array.ConvertAll(piecePoints, _
                 Function(p) New Point(p.X - 25, p.Y - 75) _
             ), _
-            ppts.Take(piecePoints.Count() - 1).Concat({CByte(129)}).ToArray _
+            pointTypes.Take(piecePoints.Count() - 1).Concat({CByte(129)}).ToArray _
         ))
         Me.BackColor = Color.SteelBlue
         initialShape = True
@@ -210,7 +210,7 @@ Public Class piece
 
             ' The region no longer carries the (-25,-75) shift, which is why initialShape is
             ' cleared below.
-            Me.Region = New Region(New System.Drawing.Drawing2D.GraphicsPath(piecePoints, ppts.Take(piecePoints.Count() - 1).Concat({CByte(129)}).ToArray))
+            Me.Region = New Region(New System.Drawing.Drawing2D.GraphicsPath(piecePoints, pointTypes.Take(piecePoints.Count() - 1).Concat({CByte(129)}).ToArray))
             Me.Location = originalLocation
 
             ' IndexOf gives -1 for an unknown name. With Shift held this becomes NW, otherwise it
