@@ -104,27 +104,27 @@ Public Class part
         Select Case Me.currentStyle
             Case partStyle.general
                 ' Every coefficient but 1 is written in front of x; a bare x is read back as 1.
-                Dim xEvalue As Boolean = Me.xMultiplier <> 1
-                Dim x = IIf(xEvalue = True, Me.xMultiplier.ToString() + "x " + Me.mathOp + " " + Me.modifier.ToString + " / " + Me.divisor.ToString, "x " + Me.mathOp + " " + Me.modifier.ToString + " / " + Me.divisor.ToString)
-                Return x
+                Dim showCoefficient As Boolean = Me.xMultiplier <> 1
+                Dim text = IIf(showCoefficient = True, Me.xMultiplier.ToString() + "x " + Me.mathOp + " " + Me.modifier.ToString + " / " + Me.divisor.ToString, "x " + Me.mathOp + " " + Me.modifier.ToString + " / " + Me.divisor.ToString)
+                Return text
             Case partStyle.multiplied
-                Dim xEvalue As Boolean = Me.xMultiplier <> 1
-                Dim x = IIf(xEvalue = True,
+                Dim showCoefficient As Boolean = Me.xMultiplier <> 1
+                Dim text = IIf(showCoefficient = True,
                             Me.multiplier.ToString + "(" + Me.xMultiplier.ToString + "x " + Me.mathOp + " " + Me.modifier.ToString + " / " + Me.divisor.ToString + ")",
                             Me.multiplier.ToString + "(x " + Me.mathOp + " " + Me.modifier.ToString + " / " + Me.divisor.ToString + ")")
 
-                Return x
+                Return text
             Case partStyle.noDivisor
-                Dim xEvalue As Boolean = Me.xMultiplier <> 1
+                Dim showCoefficient As Boolean = Me.xMultiplier <> 1
                 Dim s As String
                 ' Writes e.g. "6x + 3", the same layout the noDivisor constructor reads back.
                 Dim split() As String = {Me.xMultiplier.ToString + "x ", Me.mathOp, " ", Me.modifier.ToString}
                 s = String.Concat(split)
-                Dim x = IIf(xEvalue = True,
+                Dim text = IIf(showCoefficient = True,
                             s,
                             "x " + Me.mathOp + " " + Me.modifier.ToString)
 
-                Return x
+                Return text
             Case partStyle.noDivisor Or partStyle.noModifier
                 Return IIf(Me.xMultiplier <> 1, Me.xMultiplier.ToString + "x", "x")
             Case partStyle.noDivisor Or partStyle.noXMultiplier
