@@ -3,7 +3,7 @@
 ''' </summary>
 Public Class measurement
 
-    '1.1 Find length of rectangle side.
+    'Find length of rectangle side.
     Public Shared Function lineLength(ByVal p1 As Point, ByVal p2 As Point) As Integer
         'Creates rectangle outlined by (pointA, pointC), (pointB, pointC) 
         'and returns length of diagonal (Math.Sqrt(Rectangle_Width ^ 2 + Rectangle_Height ^ 2)).
@@ -12,7 +12,7 @@ Public Class measurement
         Return Math.Sqrt(myLrect.Width ^ 2 + myLrect.Height ^ 2)
     End Function
 
-    '1.1.1  Insures that rectangle coordinates begin in the top-left (even if points are inverted).
+    'Insures that rectangle coordinates begin in the top-left (even if points are inverted).
     Private Shared Function normalizeRect(ByVal p1 As Point, ByVal p2 As Point) As Rectangle
         ' Width and height come out non-negative in any point order. Equal coordinates give zero.
         Dim myrect As New Rectangle()

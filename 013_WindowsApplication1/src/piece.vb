@@ -38,7 +38,7 @@ Public Class piece
     ''' </summary>
     Private dragFrom As Point
 
-    '1. Rotates arbitrary point by angle theta counterclockwise.
+    'Rotates arbitrary point by angle theta counterclockwise.
     Private Function Rotate(ByVal p As Point, ByVal theta As Single) As Point
 
         ' Rotates about the origin, not the piece centre. CInt rounds each result, so repeated
@@ -49,7 +49,7 @@ Public Class piece
             )
     End Function
 
-    '2. When piece changes shape.
+    'When piece changes shape.
     Public Sub reShape()
         Me.DoubleBuffered = True
         ' The outline is shifted by (-25,-75). Setting initialShape to True tells the paint code
@@ -66,7 +66,7 @@ Public Class piece
         Me.Invalidate()
     End Sub
 
-    '3. When piece is repainted.
+    'When piece is repainted.
     Protected Overrides Sub OnPaint(ByVal pe As System.Windows.Forms.PaintEventArgs)
 
         If Me.DesignMode Then Return
@@ -121,7 +121,7 @@ Public Class piece
         MyBase.OnPaint(pe)
     End Sub
 
-    '3.1 Center of paintable area for isosceles triangle.
+    'Center of paintable area for isosceles triangle.
     Private Function findTriangleOffset() As Point
         Dim triangleCenter As Point
         ' Any other value reaches the end of the function and returns an empty Point, (0,0).
@@ -155,31 +155,31 @@ Public Class piece
         End Select
     End Function
 
-    '3.6 Offset of paintable area for square.
-    '3.6.1 Finds Y offset.
+    'Offset of paintable area for square.
+    'Finds Y offset.
     Private Function findOffsetY() As Integer
         Return piecePoints.Min(Function(p As Point) p.Y) - (If(initialShape, 75, 0))
     End Function
 
-    '3.6.2 Finds X offset.
+    'Finds X offset.
     Private Function findOffsetX() As Integer
         Return piecePoints.Min(Function(p As Point) p.X) - (If(initialShape, 25, 0))
     End Function
 
-    '3.7 Length of Isosceles Triangle Hypotenuse (if H = length of shorter side, and L = length of long (hypotenuse) side L = 3.5H).
+    'Length of Isosceles Triangle Hypotenuse (if H = length of shorter side, and L = length of long (hypotenuse) side L = 3.5H).
     Private Function lengthOfHypotenuse() As Integer
         ' Distance between points 0 and 2, divided by 3.5. For example, 140 gives 40.
         Return measurement.lineLength(piecePoints(0), piecePoints(2)) / 3.5
     End Function
 
-    '3.7.1 Length of Isosceles Triangle Shorter Sides (if H = length of shorter side, and L = length of long (hypotenuse) side L = 3.5H), S (the length of each of the two shorter sides) = Sqrt ((L^2)/2)
+    'Length of Isosceles Triangle Shorter Sides (if H = length of shorter side, and L = length of long (hypotenuse) side L = 3.5H), S (the length of each of the two shorter sides) = Sqrt ((L^2)/2)
     Private Function lengthOfPartialSides() As Integer
         ' d/sqrt(2) on each axis keeps a 45-degree step the same length as a straight one. For
         ' example, 40 gives 28.
         Return Math.Sqrt(Math.Pow(lengthOfHypotenuse(), 2) / 2)
     End Function
 
-    '4. When piece is clicked: either flip or rotate
+    'When piece is clicked: either flip or rotate
     Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
         'Determine if double-click by checking time between clicks (modulo 2^32, as the tick count wraps).
         If ((CLng(Environment.TickCount) - lastClicked) And UInteger.MaxValue) < SystemInformation.DoubleClickTime Then
@@ -190,7 +190,7 @@ Public Class piece
             Dim offsetLocation As New Point(findOffsetX(), findOffsetY())
             originalLocation.Offset(offsetLocation)
 
-            '4.1 Check to see if shift key is pressed. In Windows, when this is true (8000), 
+            'Check to see if shift key is pressed. In Windows, when this is true (8000), 
             '    it indicates that the key is currently down. When this is true (0001), 
             '    it  indicates that the key has been pressed at least once after a previous
             '    call to GetAsyncKeyState. This behavior is an attempt to emulate an
