@@ -49,14 +49,14 @@ Public Class equation
             Dim multiplier As Decimal 'I know the multiplier is a whole number but we want
             'to represent it as a decimal here to force everything to calculate
             'to a decimal for more precision, i.e. numbers which aren't whole when divided
-            Dim counter As Integer
+            Dim operatorIndex As Integer
             Dim operators As String() = New String() {"+", "-"}
             multiplier = CDec(r.Next(2, 11)) 'change multiplier to a decimal
             rNum = CDec(r.Next(2, 100)) 'change rNum (which represents the final value
             'of the equation to be equal to "equationResult") to a decimal
-            counter = r.Next(0, 2) 'randomly generated whether equation is addition or
+            operatorIndex = r.Next(0, 2) 'randomly generated whether equation is addition or
             'subtraction
-            If operators(counter) = "+" Then
+            If operators(operatorIndex) = "+" Then
                 ' Mod binds looser than /, so this tests the quotient. For example, with x = 3,
                 ' multiplier 4 and result 5, rNum starting at 2 stops at 3, giving "((4x + 3) /
                 ' 3)".
