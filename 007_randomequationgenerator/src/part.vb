@@ -118,8 +118,7 @@ Public Class part
                 Dim showCoefficient As Boolean = Me.xMultiplier <> 1
                 Dim s As String
                 ' Writes e.g. "6x + 3", the same layout the noDivisor constructor reads back.
-                Dim split() As String = {Me.xMultiplier.ToString + "x ", Me.mathOp, " ", Me.modifier.ToString}
-                s = String.Concat(split)
+                s = Me.xMultiplier.ToString + "x " + Me.mathOp + " " + Me.modifier.ToString
                 Dim text = IIf(showCoefficient = True,
                             s,
                             "x " + Me.mathOp + " " + Me.modifier.ToString)

@@ -91,8 +91,7 @@ Public Class solution
                 If nPart.currentStyle = part.partStyle.multiplied Then
                     ' Clears the fraction: 3(2x + 1 / 4) becomes "6x + 3" and the divisor is
                     ' dropped.
-                    Dim arr() As String = {((nPart.multiplier * nPart.xMultiplier).ToString + "x " + nPart.mathOp + " " + (nPart.multiplier * nPart.modifier).ToString)}
-                    Dim oPart As New part(String.Concat(arr), part.partStyle.noDivisor)
+                    Dim oPart As New part((nPart.multiplier * nPart.xMultiplier).ToString + "x " + nPart.mathOp + " " + (nPart.multiplier * nPart.modifier).ToString, part.partStyle.noDivisor)
                     nLine2_5.parts.Add(oPart)
                 Else
                     ' A multiplier of 1 means the divisor equals lowCD, so dropping "/ d" is the
