@@ -76,7 +76,8 @@ Public Class FormTests
     Public Sub ScrollingTheStepsShowsTheLabelOfTheStepInView()
         Using form = Pupil.Open(New Form1)
             Dim labels = StepToTheEnd(form)
-            While labels.Count < 3
+            ' The view is 85 pixels high, so it can scroll to 160 only past three 80-pixel drawings.
+            While labels.Count < 4
                 Pupil.Click(form.Button1)
                 labels = StepToTheEnd(form)
             End While
