@@ -334,9 +334,8 @@ Public Class solution
             textWidths(1, 2) = mathGraph.MeasureString(denominator2.ToString, smallFont).Width
             textWidths(1, 3) = mathGraph.MeasureString(oldDenominator2.ToString, smallFont).Width
 
-            ' The old values are the bracketed ones, which
-            ' parse as 0 when absent. The old values are drawn and struck through, and the new
-            ' ones are written above or below.
+            ' The old values are the bracketed ones, which parse as 0 when absent. They are drawn
+            ' and struck through, and the new ones are written above or below.
             If oldNumerator1 > 0 And oldDenominator1 > 0 Then
                 Dim lastWidths = {textWidths(0, 1), textWidths(0, 3)}
                 ' Half the width difference, the same centring that drawFraction uses, so the
