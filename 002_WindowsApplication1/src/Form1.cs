@@ -40,6 +40,8 @@ namespace WindowsApplication1 {
             this.TextBox1 = new System.Windows.Forms.TextBox();
             this.Label1 = new System.Windows.Forms.Label();
             this.Details1 = new details();
+            this.Button1.Click += new System.EventHandler(this.Button1_Click);
+            this.Details1.Resize += new System.EventHandler(this.Details1_Resize);
             this.SuspendLayout();
             // 
             // Button1
@@ -91,70 +93,10 @@ namespace WindowsApplication1 {
             this.ResumeLayout(false);
             this.PerformLayout();
         }
-        private Button _Button1;
-        internal virtual Button Button1 {
-            [System.Diagnostics.DebuggerNonUserCode()]
-            get {
-                return _Button1;
-            }
-            [System.Diagnostics.DebuggerNonUserCode()]
-            [global::System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
-            set {
-                // A new delegate for the same method on the same instance compares equal to the
-                // old one. The -= therefore detaches the handler added earlier.
-                EventHandler handler = new EventHandler(Button1_Click);
-                if (_Button1 != null) {
-                    _Button1.Click -= handler;
-                }
-                _Button1 = value;
-                if (_Button1 != null) {
-                    _Button1.Click += handler;
-                }
-            }
-        }
-        private TextBox _TextBox1;
-        internal virtual TextBox TextBox1 {
-            [System.Diagnostics.DebuggerNonUserCode()]
-            get {
-                return _TextBox1;
-            }
-            [System.Diagnostics.DebuggerNonUserCode()]
-            [global::System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
-            set {
-                _TextBox1 = value;
-            }
-        }
-        private Label _Label1;
-        internal virtual Label Label1 {
-            [System.Diagnostics.DebuggerNonUserCode()]
-            get {
-                return _Label1;
-            }
-            [System.Diagnostics.DebuggerNonUserCode()]
-            [global::System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
-            set {
-                _Label1 = value;
-            }
-        }
-        private details _Details1;
-        internal virtual details Details1 {
-            [System.Diagnostics.DebuggerNonUserCode()]
-            get {
-                return _Details1;
-            }
-            [System.Diagnostics.DebuggerNonUserCode()]
-            [global::System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
-            set {
-                EventHandler handler = new EventHandler(Details1_Resize);
-                if (_Details1 != null) {
-                    _Details1.Resize -= handler;
-                }
-                _Details1 = value;
-                if (_Details1 != null) {
-                    _Details1.Resize += handler;
-                }
-            }
-        }
+        internal Button Button1;
+        internal TextBox TextBox1;
+        internal Label Label1;
+        internal details Details1;
         /// <summary>
         /// Builds the sorted divisor list for the panel and returns the divisor count from the
         /// prime factorization. Precondition: x is at least 1, because Enumerable.Range(1, x) needs

@@ -59,18 +59,7 @@ namespace WindowsApplication1 {
         private Rectangle btn;
         private string[] btnText;
         private int btnIndex;
-        private ListBox _ListBox1;
-        internal virtual ListBox ListBox1 {
-            [System.Diagnostics.DebuggerNonUserCode()]
-            get {
-                return _ListBox1;
-            }
-            [System.Diagnostics.DebuggerNonUserCode()]
-            [global::System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
-            set {
-                _ListBox1 = value;
-            }
-        }
+        internal ListBox ListBox1;
         /// <summary>
         /// A click inside the circle toggles the panel. Odd counts unfold it to 255 and even counts
         /// fold it to 15. The new height sets off the parent form's Resize handler.
