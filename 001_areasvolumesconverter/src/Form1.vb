@@ -112,8 +112,8 @@ Public Class Form1
 
                 If conversion = "area" Then
 
-                    ' Same indices leave chainUnits as Nothing, so no diagram is drawn and the result
-                    ' equals the input.
+                    ' Same indices leave chainUnits as Nothing, so no diagram is drawn and the
+                    ' result equals the input.
                     If ComboBox2.SelectedIndex > ComboBox1.SelectedIndex Then
                         chainUnits = areas.Skip(ComboBox1.SelectedIndex).Take(ComboBox2.SelectedIndex + 1 - ComboBox1.SelectedIndex).ToArray()
                         measurements = areas
@@ -181,8 +181,8 @@ Public Class Form1
                     arrowPath.AddLine(0, 0, -2, -5)
                     arrowPath.AddLine(-2, -5, 2, -5)
 
-                    ' multiplyPen gets the arrowhead at its end and dividePen at its start, so the top arrows
-                    ' point right and the bottom ones point left.
+                    ' multiplyPen gets the arrowhead at its end and dividePen at its start, so the
+                    ' top arrows point right and the bottom ones point left.
                     multiplyPen.CustomEndCap = New Drawing2D.CustomLineCap(arrowPath, Nothing)
                     dividePen.CustomStartCap = New Drawing2D.CustomLineCap(arrowPath, Nothing)
 

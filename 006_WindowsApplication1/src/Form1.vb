@@ -32,9 +32,9 @@ Public Class Form1
                     If cell.X < 6 Then
                         Dim column = 6
                         Dim row = 3
-                        ' The walk starts on the left 1 at column 6, row 3. Each step goes one row down,
-                        ' and every second step also goes one column right, which moves down-right
-                        ' on the offset grid. It stops at the first missing cell.
+                        ' The walk starts on the left 1 at column 6, row 3. Each step goes one row
+                        ' down, and every second step also goes one column right, which moves
+                        ' down-right on the offset grid. It stops at the first missing cell.
                         Dim cellFound As cell = Array.Find(cells.ToArray, Function(c) c.column = column And c.row = row)
                         Do While cellFound IsNot Nothing
                             ' Colours are changed in place, so the Invalidate call above repaints
